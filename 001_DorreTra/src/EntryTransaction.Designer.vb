@@ -414,10 +414,10 @@ Partial Class EntryTransaction
         Me.txtAmt.AutoSkip = False
         Me.txtAmt.BackColor = System.Drawing.Color.FromArgb(CType(CType(254, Byte), Integer), CType(CType(239, Byte), Integer), CType(CType(222, Byte), Integer))
         Me.txtAmt.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtAmt.CheckKey = BraleNor.BraleNor._CheckKey.Numbers
-        Me.txtAmt.CheckValidation = BraleNor.BraleNor._CheckValidation.AllowBlank
+        Me.txtAmt.CheckKey = BraleNor.BraleNor._CheckKey.Numeric
+        Me.txtAmt.CheckValidation = BraleNor.BraleNor._CheckValidation.No
         Me.txtAmt.CustomCharacterString = Nothing
-        Me.txtAmt.DateSeparator = BraleNor.BraleNor._DateSeparator.Default
+        Me.txtAmt.DateSeparator = BraleNor.BraleNor._DateSeparator.Slash
         Me.txtAmt.Enabled = False
         Me.txtAmt.ErrorMessage = Nothing
         Me.txtAmt.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -435,9 +435,9 @@ Partial Class EntryTransaction
         Me.txtInvno.AutoSkip = False
         Me.txtInvno.BackColor = System.Drawing.Color.FromArgb(CType(CType(254, Byte), Integer), CType(CType(239, Byte), Integer), CType(CType(222, Byte), Integer))
         Me.txtInvno.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtInvno.CheckKey = BraleNor.BraleNor._CheckKey.Numbers
+        Me.txtInvno.CheckKey = BraleNor.BraleNor._CheckKey.Numeric
         Me.txtInvno.CustomCharacterString = Nothing
-        Me.txtInvno.DateSeparator = BraleNor.BraleNor._DateSeparator.Default
+        Me.txtInvno.DateSeparator = BraleNor.BraleNor._DateSeparator.Slash
         Me.txtInvno.Enabled = False
         Me.txtInvno.ErrorMessage = Nothing
         Me.txtInvno.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

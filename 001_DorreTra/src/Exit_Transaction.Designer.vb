@@ -458,7 +458,7 @@ Partial Class Exit_Transaction
         Me.txtInvno.AutoSkip = False
         Me.txtInvno.BackColor = System.Drawing.Color.FromArgb(CType(CType(254, Byte), Integer), CType(CType(239, Byte), Integer), CType(CType(222, Byte), Integer))
         Me.txtInvno.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtInvno.CheckKey = BraleNor.BraleNor._CheckKey.INTEGER_SIGN
+        Me.txtInvno.CheckKey = BraleNor.BraleNor._CheckKey.Numeric
         Me.txtInvno.CustomCharacterString = Nothing
         Me.txtInvno.DateSeparator = BraleNor.BraleNor._DateSeparator.SLASH
         Me.txtInvno.ErrorMessage = Nothing

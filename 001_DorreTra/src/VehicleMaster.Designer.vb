@@ -98,8 +98,8 @@ Partial Class VehicleMaster
         Me.txtSequence.AutoSkip = False
         Me.txtSequence.BackColor = System.Drawing.Color.LightCyan
         Me.txtSequence.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtSequence.CheckKey = BraleNor.BraleNor._CheckKey.AllKey
-        Me.txtSequence.CheckValidation = BraleNor.BraleNor._CheckValidation.OnTextChangedValidation
+        Me.txtSequence.CheckKey = BraleNor.BraleNor._CheckKey.No
+        Me.txtSequence.CheckValidation = BraleNor.BraleNor._CheckValidation.No
         Me.txtSequence.CustomCharacterString = Nothing
         Me.txtSequence.DateSeparator = BraleNor.BraleNor._DateSeparator.Slash
         Me.txtSequence.ErrorMessage = Nothing
@@ -140,8 +140,8 @@ Partial Class VehicleMaster
         Me.txtSun.AutoSkip = False
         Me.txtSun.BackColor = System.Drawing.Color.LightCyan
         Me.txtSun.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtSun.CheckKey = BraleNor.BraleNor._CheckKey.AllKey
-        Me.txtSun.CheckValidation = BraleNor.BraleNor._CheckValidation.OnTextChangedValidation
+        Me.txtSun.CheckKey = BraleNor.BraleNor._CheckKey.No
+        Me.txtSun.CheckValidation = BraleNor.BraleNor._CheckValidation.No
         Me.txtSun.CustomCharacterString = Nothing
         Me.txtSun.DateSeparator = BraleNor.BraleNor._DateSeparator.Slash
         Me.txtSun.ErrorMessage = Nothing
@@ -171,8 +171,8 @@ Partial Class VehicleMaster
         Me.txtSat.AutoSkip = False
         Me.txtSat.BackColor = System.Drawing.Color.LightCyan
         Me.txtSat.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtSat.CheckKey = BraleNor.BraleNor._CheckKey.AllKey
-        Me.txtSat.CheckValidation = BraleNor.BraleNor._CheckValidation.OnTextChangedValidation
+        Me.txtSat.CheckKey = BraleNor.BraleNor._CheckKey.No
+        Me.txtSat.CheckValidation = BraleNor.BraleNor._CheckValidation.No
         Me.txtSat.CustomCharacterString = Nothing
         Me.txtSat.DateSeparator = BraleNor.BraleNor._DateSeparator.Slash
         Me.txtSat.ErrorMessage = Nothing
@@ -191,8 +191,8 @@ Partial Class VehicleMaster
         Me.txtFri.AutoSkip = False
         Me.txtFri.BackColor = System.Drawing.Color.LightCyan
         Me.txtFri.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtFri.CheckKey = BraleNor.BraleNor._CheckKey.AllKey
-        Me.txtFri.CheckValidation = BraleNor.BraleNor._CheckValidation.OnTextChangedValidation
+        Me.txtFri.CheckKey = BraleNor.BraleNor._CheckKey.No
+        Me.txtFri.CheckValidation = BraleNor.BraleNor._CheckValidation.No
         Me.txtFri.CustomCharacterString = Nothing
         Me.txtFri.DateSeparator = BraleNor.BraleNor._DateSeparator.Slash
         Me.txtFri.ErrorMessage = Nothing
@@ -211,8 +211,8 @@ Partial Class VehicleMaster
         Me.txtThu.AutoSkip = False
         Me.txtThu.BackColor = System.Drawing.Color.LightCyan
         Me.txtThu.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtThu.CheckKey = BraleNor.BraleNor._CheckKey.AllKey
-        Me.txtThu.CheckValidation = BraleNor.BraleNor._CheckValidation.OnTextChangedValidation
+        Me.txtThu.CheckKey = BraleNor.BraleNor._CheckKey.No
+        Me.txtThu.CheckValidation = BraleNor.BraleNor._CheckValidation.No
         Me.txtThu.CustomCharacterString = Nothing
         Me.txtThu.DateSeparator = BraleNor.BraleNor._DateSeparator.Slash
         Me.txtThu.ErrorMessage = Nothing
@@ -231,8 +231,8 @@ Partial Class VehicleMaster
         Me.txtWed.AutoSkip = False
         Me.txtWed.BackColor = System.Drawing.Color.LightCyan
         Me.txtWed.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtWed.CheckKey = BraleNor.BraleNor._CheckKey.AllKey
-        Me.txtWed.CheckValidation = BraleNor.BraleNor._CheckValidation.OnTextChangedValidation
+        Me.txtWed.CheckKey = BraleNor.BraleNor._CheckKey.No
+        Me.txtWed.CheckValidation = BraleNor.BraleNor._CheckValidation.No
         Me.txtWed.CustomCharacterString = Nothing
         Me.txtWed.DateSeparator = BraleNor.BraleNor._DateSeparator.Slash
         Me.txtWed.ErrorMessage = Nothing
@@ -251,8 +251,8 @@ Partial Class VehicleMaster
         Me.txtTue.AutoSkip = False
         Me.txtTue.BackColor = System.Drawing.Color.LightCyan
         Me.txtTue.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtTue.CheckKey = BraleNor.BraleNor._CheckKey.AllKey
-        Me.txtTue.CheckValidation = BraleNor.BraleNor._CheckValidation.OnTextChangedValidation
+        Me.txtTue.CheckKey = BraleNor.BraleNor._CheckKey.No
+        Me.txtTue.CheckValidation = BraleNor.BraleNor._CheckValidation.No
         Me.txtTue.CustomCharacterString = Nothing
         Me.txtTue.DateSeparator = BraleNor.BraleNor._DateSeparator.Slash
         Me.txtTue.ErrorMessage = Nothing
@@ -271,8 +271,8 @@ Partial Class VehicleMaster
         Me.txtMon.AutoSkip = False
         Me.txtMon.BackColor = System.Drawing.Color.LightCyan
         Me.txtMon.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtMon.CheckKey = BraleNor.BraleNor._CheckKey.AllKey
-        Me.txtMon.CheckValidation = BraleNor.BraleNor._CheckValidation.OnTextChangedValidation
+        Me.txtMon.CheckKey = BraleNor.BraleNor._CheckKey.No
+        Me.txtMon.CheckValidation = BraleNor.BraleNor._CheckValidation.No
         Me.txtMon.CustomCharacterString = Nothing
         Me.txtMon.DateSeparator = BraleNor.BraleNor._DateSeparator.Slash
         Me.txtMon.ErrorMessage = Nothing

@@ -158,9 +158,9 @@ Partial Class frmProgrammeSettings
         Me.txtPrintDest.BackColor = System.Drawing.Color.FromArgb(CType(CType(254, Byte), Integer), CType(CType(239, Byte), Integer), CType(CType(222, Byte), Integer))
         Me.txtPrintDest.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtPrintDest.CheckKey = BraleNor.BraleNor._CheckKey.Numeric
-        Me.txtPrintDest.CheckValidation = BraleNor.BraleNor._CheckValidation.RegularExpression
+        Me.txtPrintDest.CheckValidation = BraleNor.BraleNor._CheckValidation.RegularExpressionValidation
         Me.txtPrintDest.CustomCharacterString = Nothing
-        Me.txtPrintDest.DateSeparator = BraleNor.BraleNor._DateSeparator.[Default]
+        Me.txtPrintDest.DateSeparator = BraleNor.BraleNor._DateSeparator.Slash
         Me.txtPrintDest.ErrorMessage = Nothing
         Me.txtPrintDest.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtPrintDest.ForeColor = System.Drawing.Color.DarkMagenta

@@ -247,7 +247,7 @@ Partial Class frmSlipLost
         Me.txtInvno.AutoSkip = False
         Me.txtInvno.BackColor = System.Drawing.Color.FromArgb(CType(CType(254, Byte), Integer), CType(CType(239, Byte), Integer), CType(CType(222, Byte), Integer))
         Me.txtInvno.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtInvno.CheckKey = BraleNor.BraleNor._CheckKey.All
+        Me.txtInvno.CheckKey = BraleNor.BraleNor._CheckKey.No
         Me.txtInvno.CustomCharacterString = Nothing
         Me.txtInvno.DateSeparator = BraleNor.BraleNor._DateSeparator.Slash
         Me.txtInvno.ErrorMessage = Nothing
