@@ -329,7 +329,7 @@ EmptyDatabaseErr:
         While LReader.Read()
             If LReader.Item("UserName").ToString = "MASTER" Then
                 LOldPWD = LReader.Item("PWD").ToString
-                LMasterPWD = EncryptPassword("<MasterPassword>", "E")
+                LMasterPWD = EncryptPassword("MASTERPWD", "E")
                 LPerPWD = "MASTER"
                 LMasterDRight = EncryptSecurityLevel("E", "Y", 987, "MASTER")
                 LMasterMRight = EncryptSecurityLevel("E", "Y", 654, Trim("MASTER"))
@@ -542,7 +542,7 @@ CompactDatabaseErr:
 
         Call GenDsn()
 
-        gRpt.RecordSelectionFormula = "{Sale1.vtype} = '" & LVtype & "' and {Sale1.vdt} = date(" & Year(LVdt) & "," & Month(LVdt) & "," & Day(LVdt) & ") and {Sale1.vno} = " & LVno
+        gRpt.RecordSelectionFormula = "{Sale1.vtype} = '" & LVtype & "' and {Sale1.vdt} = date(" & Year(LVdt) & "," & Month(LVdt) & "," & DateAndTime.Day(LVdt) & ") and {Sale1.vno} = " & LVno
 
         gRpt.ReportDefinition.ReportObjects.Item("CompName").Text = gCompName
         gRpt.ReportDefinition.ReportObjects.Item("CompAddress").Text = gCompAddress1
@@ -691,7 +691,7 @@ CompactDatabaseErr:
         ShowHideMessage(True, "R")
         Call GenDsn()
 
-        gRpt.RecordSelectionFormula = "{Trn.vtype} = '" & LVtype & "' and {Trn.vdt} = date(" & Year(LVdt) & "," & Month(LVdt) & "," & Day(LVdt) & ") and {Trn.vno} = " & LVno
+        gRpt.RecordSelectionFormula = "{Trn.vtype} = '" & LVtype & "' and {Trn.vdt} = date(" & Year(LVdt) & "," & Month(LVdt) & "," & DateAndTime.Day(LVdt) & ") and {Trn.vno} = " & LVno
 
         gRpt.ReportDefinition.ReportObjects.Item("CompName").Text = gCompName
         gRpt.ReportDefinition.ReportObjects.Item("CompAddress").Text = gCompAddress

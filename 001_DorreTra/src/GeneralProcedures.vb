@@ -172,7 +172,7 @@ Module GeneralProcedures
             If LDOB.Month > Now.Month Then
                 mAge = mAge - 1
             ElseIf LDOB.Month = Now.Month Then
-                If Day(LDOB) > Day(Now) Then
+                If DateAndTime.Day(LDOB) > DateAndTime.Day(Now) Then
                     mAge = mAge - 1
                 End If
             End If

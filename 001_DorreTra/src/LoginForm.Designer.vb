@@ -145,6 +145,7 @@ Partial Class LoginForm
         DataGridViewCellStyle4.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(250, Byte), Integer), CType(CType(206, Byte), Integer), CType(CType(133, Byte), Integer))
         DataGridViewCellStyle4.SelectionForeColor = System.Drawing.Color.Black
         Me.Grid.RowsDefaultCellStyle = DataGridViewCellStyle4
+        Me.Grid.RowTemplate.Height = 30
         Me.Grid.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.Grid.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.Grid.Size = New System.Drawing.Size(707, 181)

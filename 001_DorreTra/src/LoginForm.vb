@@ -63,6 +63,7 @@ Public Class LoginForm
         ElseIf mPassword = "SETBRANCH" Then
             mStr = "Select CompTel from Control"
             mCtlReader = gClsDA.GetRecords(mStr)
+            mCtlReader.Read()
             mBranchCode = IIf(IsDBNull(mCtlReader("CompTel")), "", mCtlReader("CompTel"))
             mCtlReader.Close()
             mBranchCode = InputBox("Enter Branch Code", , UCase(mBranchCode))
@@ -140,7 +141,7 @@ Public Class LoginForm
     End Sub
 
     Private Sub LoginForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        mMyPassWord = Mid(Year(Now) + Month(Now) + Day(Now) * Rnd() + 2479.82 * Day(Now), 1, 11)
+        mMyPassWord = Mid(Year(Now) + Month(Now) + DateAndTime.Day(Now) * Rnd() + 2479.82 * DateAndTime.Day(Now), 1, 11)
         If Val(Mid(mMyPassWord, 11, 1)) > 5 Then mMyPassWord = Mid(mMyPassWord, 1, 9) & Val(Mid(mMyPassWord, 10, 1)) + 1
         Dim mReturn As Boolean
         mReturn = GetCompanies()
@@ -241,7 +242,7 @@ L1:
             .Columns.Add("Company", "COMPANY")
             .Columns.Add("Database", "DATABASE")
             .Columns(0).Width = 688
-            .Columns(1).Width = 0
+            .Columns(1).Visible = False
             .Columns(0).SortMode = DataGridViewColumnSortMode.NotSortable
             .Columns(1).SortMode = DataGridViewColumnSortMode.NotSortable
         End With

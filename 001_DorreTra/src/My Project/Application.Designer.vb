@@ -1,0 +1,26 @@
+'------------------------------------------------------------------------------
+' The start of the program: LoginForm is the first screen. LoginForm closes itself after it shows
+' MainScreen, so the program ends when the last form closes.
+'------------------------------------------------------------------------------
+
+
+
+Namespace My
+
+    Partial Friend Class MyApplication
+
+        <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
+        Public Sub New()
+            MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
+            Me.IsSingleInstance = False
+            Me.EnableVisualStyles = True
+            Me.SaveMySettingsOnExit = True
+            Me.ShutDownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterAllFormsClose
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = Global.DorreTra.LoginForm
+        End Sub
+    End Class
+End Namespace

@@ -1,0 +1,48 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmViewReport
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.crvView = New CrystalDecisions.Windows.Forms.CrystalReportViewer
+        Me.SuspendLayout()
+        '
+        'crvView
+        '
+        Me.crvView.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.crvView.Location = New System.Drawing.Point(0, 0)
+        Me.crvView.Name = "crvView"
+        Me.crvView.Size = New System.Drawing.Size(640, 480)
+        Me.crvView.TabIndex = 0
+        '
+        'frmViewReport
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(640, 480)
+        Me.Controls.Add(Me.crvView)
+        Me.Name = "frmViewReport"
+        Me.Text = "View Report"
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents crvView As CrystalDecisions.Windows.Forms.CrystalReportViewer
+End Class
