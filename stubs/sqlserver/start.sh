@@ -12,7 +12,7 @@ DBDIR=$(cd "$(dirname "$0")/../../001_DorreTra/db" && pwd)
 ME=$(id -un)
 # The server refuses to run as root, so as root it runs as postgres.
 if [ "$(id -u)" = 0 ]; then AS="runuser -u postgres --"; OWNER=postgres; else AS=""; OWNER=$ME; fi
-PSQL="$AS $BIN/psql -X -q -v ON_ERROR_STOP=1 -h $ROOT/run -p $PORT -U $OWNER"
+PSQL="env PGOPTIONS=-cclient_min_messages=warning $AS $BIN/psql -X -q -v ON_ERROR_STOP=1 -h $ROOT/run -p $PORT -U $OWNER"
 
 mkdir -p "$ROOT/run"
 chown "$OWNER" "$ROOT" "$ROOT/run"
@@ -32,8 +32,9 @@ fi
 if [ "$ME" != "$OWNER" ] && [ -z "$($PSQL -d postgres -tAc "select 1 from pg_roles where rolname = '$ME'")" ]; then
   $PSQL -d postgres -c "create role \"$ME\" login superuser"
 fi
-if [ "$1" = "--reset" ]; then
-  $PSQL -d postgres -c "drop database if exists parking with (force)"
+if [ "$1" = "--reset" ] && [ -n "$($PSQL -d postgres -tAc "select 1 from pg_database where datname = 'parking'")" ]; then
+  # Emptied in place, so that the program's open connections stay usable.
+  (echo "drop schema public cascade; create schema public;"; cat "$DBDIR/schema.sql" "$DBDIR/seed.sql") | $PSQL -d parking
 fi
 for DB in master parking; do
   if [ -z "$($PSQL -d postgres -tAc "select 1 from pg_database where datname = '$DB'")" ]; then

@@ -1,0 +1,36 @@
+''' <summary>
+''' The tests' view of the database stand-in: resets it to the seed and reads values with psql, apart
+''' from the program's own data access.
+''' </summary>
+Public Module Db
+    Public ReadOnly Root As String = FindRoot()
+
+    Private Function FindRoot() As String
+        Dim Folder As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until IO.Directory.Exists(IO.Path.Combine(Folder, "stubs"))
+            Folder = IO.Path.GetDirectoryName(Folder.TrimEnd("/"c))
+        Loop
+        Return Folder
+    End Function
+
+    ''' <summary>Runs a program to its end and returns what it printed.</summary>
+    Public Function Shell(ByVal Program As String, ByVal Arguments As String, Optional ByVal Folder As String = Nothing) As String
+        Dim Info As New ProcessStartInfo(Program, Arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = If(Folder, Root)}
+        Using Run As Process = Process.Start(Info)
+            Dim Output As String = Run.StandardOutput.ReadToEnd()
+            If Not Run.WaitForExit(120000) Then Run.Kill()
+            Return Output.Trim()
+        End Using
+    End Function
+
+    Public Sub Reset()
+        DeclarationAndConnect.db.Close()
+        DeclarationAndConnect.dbMaster.Close()
+        Shell("bash", "stubs/sqlserver/start.sh --reset")
+        gDBaseName = "parking"
+    End Sub
+
+    Public Function Value(ByVal Sql As String) As String
+        Return Shell("psql", "-h 127.0.0.1 -p 55432 -d parking -tAc """ & Sql & """")
+    End Function
+End Module
