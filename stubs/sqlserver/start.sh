@@ -7,7 +7,7 @@
 set -e
 BIN=/usr/lib/postgresql/15/bin
 ROOT=${DORRETRA_PG:-/tmp/dorretra-pg}
-PORT=55432
+PORT=${DORRETRA_PG_PORT:-55432}
 DBDIR=$(cd "$(dirname "$0")/../../001_DorreTra/db" && pwd)
 ME=$(id -un)
 # The server refuses to run as root, so as root it runs as postgres.

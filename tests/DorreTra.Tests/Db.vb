@@ -30,7 +30,10 @@ Public Module Db
         gDBaseName = "parking"
     End Sub
 
+    ''' <summary>Runs SQL with psql against the server and database that ServerName.txt names.</summary>
     Public Function Value(ByVal Sql As String) As String
-        Return Shell("psql", "-h 127.0.0.1 -p 55432 -d parking -tAc """ & Sql & """")
+        Dim Server() As String = IO.File.ReadAllLines(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ServerName.txt"))
+        Dim HostPort() As String = Server(0).Split(","c)
+        Return Shell("psql", "-h " & HostPort(0) & " -p " & HostPort(1) & " -d " & Server(1) & " -tAc """ & Sql & """")
     End Function
 End Module
