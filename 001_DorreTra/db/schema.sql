@@ -87,7 +87,13 @@ create table trn (
     exitimage   bytea,
     exitdate    timestamp,
     totalh      integer,
-    totalm      integer
+    totalm      integer,
+    -- A lost slip (frmSlipLost): the owner who took the vehicle out without it.
+    ownername    varchar(50),
+    owneraddress varchar(50),
+    ownermobile  varchar(50),
+    ownerlicence varchar(50),
+    ownerimage   bytea
 );
 
 -- Rows staged for reports, per workstation (SysMark) and report (RepMark).

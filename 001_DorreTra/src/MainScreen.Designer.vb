@@ -23,6 +23,8 @@ Partial Class MainScreen
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
+        Me.TransactionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.SlipLostToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip
         Me.stsMessage = New System.Windows.Forms.ToolStripStatusLabel
@@ -34,11 +36,24 @@ Partial Class MainScreen
         'MenuStrip1
         '
         Me.MenuStrip1.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExitToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TransactionToolStripMenuItem, Me.ExitToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(1016, 26)
         Me.MenuStrip1.TabIndex = 0
+        '
+        'TransactionToolStripMenuItem
+        '
+        Me.TransactionToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SlipLostToolStripMenuItem})
+        Me.TransactionToolStripMenuItem.Name = "TransactionToolStripMenuItem"
+        Me.TransactionToolStripMenuItem.Size = New System.Drawing.Size(105, 22)
+        Me.TransactionToolStripMenuItem.Text = "&Transaction"
+        '
+        'SlipLostToolStripMenuItem
+        '
+        Me.SlipLostToolStripMenuItem.Name = "SlipLostToolStripMenuItem"
+        Me.SlipLostToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
+        Me.SlipLostToolStripMenuItem.Text = "&Slip Lost"
         '
         'ExitToolStripMenuItem
         '
@@ -93,4 +108,6 @@ Partial Class MainScreen
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents stsMessage As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents stsProgress As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents TransactionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SlipLostToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 End Class

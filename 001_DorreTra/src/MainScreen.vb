@@ -11,4 +11,8 @@ Public Class MainScreen
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         Me.Close()
     End Sub
+
+    Private Sub SlipLostToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SlipLostToolStripMenuItem.Click
+        ShowForm(frmSlipLost, Me)
+    End Sub
 End Class

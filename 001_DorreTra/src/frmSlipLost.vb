@@ -29,8 +29,8 @@ Public Class frmSlipLost
                         txtInvno.Focus()
                     End If
             End Select
-        Else
-            Checkkeyvalue(e)
+            ' The owner's boxes are BraleNor boxes, which move to the next box on Enter (and back
+            ' on Up) themselves; Checkkeyvalue here sent a second Tab that skipped a box.
         End If
     End Sub
     Private Sub CheckBillExist()
@@ -197,5 +197,44 @@ Public Class frmSlipLost
         Loop
         lreader.Close()
         db.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Stores the owner's details and picture on the ticket shown and closes it as an exit now, with
+    ''' the exit camera's current frame as the exit picture; then the form waits for the next ticket.
+    ''' </summary>
+    Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
+        Dim msOwner As New MemoryStream
+        Dim msExit As New MemoryStream
+        Dim Data As IDataObject
+        Dim cmd As SqlCommand
+        ' Save Image reopened the exit preview, so the frame copied here is the exit picture.
+        SendMessage(hHwnd, WM_CAP_EDIT_COPY, 0, 0)
+        Data = Clipboard.GetDataObject()
+        If Data.GetDataPresent(GetType(System.Drawing.Bitmap)) Then CType(Data.GetData(GetType(System.Drawing.Bitmap)), Bitmap).Save(msExit, System.Drawing.Imaging.ImageFormat.Jpeg)
+        If Not (PicOwner.Image Is Nothing) Then PicOwner.Image.Save(msOwner, System.Drawing.Imaging.ImageFormat.Jpeg)
+        mStrSQL = "Update trn set OwnerName = @Name, OwnerAddress = @Address, OwnerMobile = @Mobile, OwnerLicence = @Licence, OwnerImage = @Owner, ExitImage = @Picture, ExitDate = @Date where TrnId = @TrnId"
+        If db.State = ConnectionState.Closed Then Connect()
+        cmd = New SqlCommand(mStrSQL, db)
+        With cmd
+            .Parameters.Add(New SqlParameter("@Name", SqlDbType.VarChar)).Value = txtname.Text
+            .Parameters.Add(New SqlParameter("@Address", SqlDbType.VarChar)).Value = txtaddr.Text
+            .Parameters.Add(New SqlParameter("@Mobile", SqlDbType.VarChar)).Value = txtMobile.Text
+            .Parameters.Add(New SqlParameter("@Licence", SqlDbType.VarChar)).Value = txtLic.Text
+            .Parameters.Add(New SqlParameter("@Owner", SqlDbType.Binary)).Value = IIf(msOwner.Length = 0, DBNull.Value, msOwner.ToArray)
+            .Parameters.Add(New SqlParameter("@Picture", SqlDbType.Binary)).Value = IIf(msExit.Length = 0, DBNull.Value, msExit.ToArray)
+            .Parameters.Add(New SqlParameter("@Date", SqlDbType.DateTime)).Value = Now
+            .Parameters.Add(New SqlParameter("@TrnId", SqlDbType.Int)).Value = Val(Trim(txtInvno.Text))
+        End With
+        cmd.ExecuteNonQuery()
+        db.Close()
+        clearform()
+        txtname.Text = ""
+        txtaddr.Text = ""
+        txtMobile.Text = ""
+        txtLic.Text = ""
+        cmdSave.Enabled = False
+        txtInvno.Enabled = True
+        txtInvno.Focus()
     End Sub
 End Class

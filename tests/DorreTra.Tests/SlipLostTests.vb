@@ -1,0 +1,46 @@
+Imports System.Drawing
+Imports System.Reflection
+
+''' <summary>The slip-lost screen (issue 6): an open ticket closed on the owner's details and picture.</summary>
+Public Class SlipLostTests
+    Public Sub New()
+        Db.Reset()
+    End Sub
+
+    Private Shared Sub PressEnter(ByVal Box As Control)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Box, {New KeyEventArgs(Keys.Enter)})
+    End Sub
+
+    <Fact>
+    Public Sub SaveStoresTheOwnerAndClosesTheTicket()
+        Dim Drawn As New IO.MemoryStream
+        Using Entry As New Bitmap(64, 48)
+            Graphics.FromImage(Entry).Clear(Color.Green)
+            Entry.Save(Drawn, Imaging.ImageFormat.Png)
+        End Using
+        Db.Value("insert into vehicletype (name) values ('CAR'); insert into trn (trnid, entrydate, vehicletype, vehicleno, amount, entryimage) values (7, now(), 1, 'KA01AB1234', 20, decode('" & BitConverter.ToString(Drawn.ToArray).Replace("-", "") & "', 'hex'))")
+        Ui.Run(Sub()
+                   Dim Screen As frmSlipLost = DorreTra.My.MyProject.Forms.frmSlipLost
+                   Screen.Show()
+                   Screen.txtInvno.Text = "7"
+                   PressEnter(Screen.txtInvno)
+                   Assert.Equal("KA01AB1234 CAR", Screen.lblvehicleno.Text & " " & Screen.lblvehicletype.Text)
+                   Assert.NotNull(Screen.PicEntry.Image)
+                   Screen.cmdCapture.PerformClick()
+                   Assert.False(Screen.cmdSave.Enabled)
+                   Screen.cmdCapture.PerformClick()
+                   Assert.NotNull(Screen.PicOwner.Image)
+                   Screen.txtname.Text = "RAVI"
+                   Screen.txtaddr.Text = "12 PARK ST"
+                   Screen.txtMobile.Text = "98765"
+                   Screen.txtLic.Text = "DL1"
+                   Screen.cmdSave.PerformClick()
+                   Assert.True(Screen.txtInvno.Enabled AndAlso Screen.txtInvno.Text = "" AndAlso Not Screen.cmdSave.Enabled)
+                   Screen.txtInvno.Text = "7"
+                   PressEnter(Screen.txtInvno)
+                   Assert.Contains("Vehicle of Bill No. 7 already Exit from Parking", Ui.Said)
+                   Screen.Close()
+               End Sub)
+        Assert.Equal("RAVI|12 PARK ST|98765|DL1|t|t", Db.Value("select concat_ws('|', ownername, owneraddress, ownermobile, ownerlicence, ownerimage is not null, exitimage is not null) from trn where trnid = 7 and exitdate is not null"))
+    End Sub
+End Class
