@@ -241,6 +241,7 @@ Partial Class EntryTransaction
         DataGridViewCellStyle5.SelectionBackColor = System.Drawing.Color.Navy
         DataGridViewCellStyle5.SelectionForeColor = System.Drawing.Color.Gold
         Me.Grid.RowsDefaultCellStyle = DataGridViewCellStyle5
+        Me.Grid.RowTemplate.Height = 66
         Me.Grid.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.Grid.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.Grid.Size = New System.Drawing.Size(476, 244)

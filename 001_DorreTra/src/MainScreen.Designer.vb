@@ -24,6 +24,8 @@ Partial Class MainScreen
     Private Sub InitializeComponent()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.EntryTransactionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ExitTransactionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip
         Me.stsMessage = New System.Windows.Forms.ToolStripStatusLabel
         Me.stsProgress = New System.Windows.Forms.ToolStripProgressBar
@@ -34,11 +36,23 @@ Partial Class MainScreen
         'MenuStrip1
         '
         Me.MenuStrip1.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExitToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EntryTransactionToolStripMenuItem, Me.ExitTransactionToolStripMenuItem, Me.ExitToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(1016, 26)
         Me.MenuStrip1.TabIndex = 0
+        '
+        'EntryTransactionToolStripMenuItem
+        '
+        Me.EntryTransactionToolStripMenuItem.Name = "EntryTransactionToolStripMenuItem"
+        Me.EntryTransactionToolStripMenuItem.Size = New System.Drawing.Size(66, 22)
+        Me.EntryTransactionToolStripMenuItem.Text = "&Entry"
+        '
+        'ExitTransactionToolStripMenuItem
+        '
+        Me.ExitTransactionToolStripMenuItem.Name = "ExitTransactionToolStripMenuItem"
+        Me.ExitTransactionToolStripMenuItem.Size = New System.Drawing.Size(90, 22)
+        Me.ExitTransactionToolStripMenuItem.Text = "Exi&t Vehicle"
         '
         'ExitToolStripMenuItem
         '
@@ -90,6 +104,8 @@ Partial Class MainScreen
     End Sub
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EntryTransactionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitTransactionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents stsMessage As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents stsProgress As System.Windows.Forms.ToolStripProgressBar

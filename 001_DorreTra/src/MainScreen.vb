@@ -8,6 +8,19 @@ Public Class MainScreen
         Me.Text = gCompName
     End Sub
 
+    ' Entry and exit share the one capture window (hHwnd), so each disables the other's item while
+    ' it is open; their Exit buttons enable it again.
+    Private Sub EntryTransactionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EntryTransactionToolStripMenuItem.Click
+        ExitTransactionToolStripMenuItem.Enabled = False
+        EntryTransaction.Mode = "A"
+        ShowForm(EntryTransaction, Me)
+    End Sub
+
+    Private Sub ExitTransactionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitTransactionToolStripMenuItem.Click
+        EntryTransactionToolStripMenuItem.Enabled = False
+        ShowForm(Exit_Transaction, Me)
+    End Sub
+
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         Me.Close()
     End Sub

@@ -1,9 +1,17 @@
 ' Stands in for Microsoft.VisualBasic.PowerPacks (ShapeContainer, Shape, RectangleShape, LineShape):
-' only the members the screens' designers set. The container is a control that paints its shapes.
+' only the members the screens' designers set. The container is a control that paints its shapes
+' and scales them with the form.
 Public Class ShapeContainer
     Inherits Control
 
     Public ReadOnly Property Shapes As New List(Of Shape)
+
+    Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
+        MyBase.ScaleControl(factor, specified)
+        For Each lShape As Shape In Shapes
+            lShape.Scale(factor)
+        Next
+    End Sub
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         MyBase.OnPaint(e)
@@ -23,6 +31,7 @@ Public MustInherit Class Shape
     Public Property BorderWidth As Integer = 1
 
     Friend MustOverride Sub Draw(ByVal g As Graphics, ByVal lPen As Pen)
+    Friend MustOverride Sub Scale(ByVal factor As SizeF)
 End Class
 
 Public Class RectangleShape
@@ -32,6 +41,11 @@ Public Class RectangleShape
 
     Friend Overrides Sub Draw(ByVal g As Graphics, ByVal lPen As Pen)
         g.DrawRectangle(lPen, New Rectangle(Location, Size))
+    End Sub
+
+    Friend Overrides Sub Scale(ByVal factor As SizeF)
+        Location = New Point(CInt(Location.X * factor.Width), CInt(Location.Y * factor.Height))
+        Size = New Size(CInt(Size.Width * factor.Width), CInt(Size.Height * factor.Height))
     End Sub
 End Class
 
@@ -44,5 +58,10 @@ Public Class LineShape
 
     Friend Overrides Sub Draw(ByVal g As Graphics, ByVal lPen As Pen)
         g.DrawLine(lPen, X1, Y1, X2, Y2)
+    End Sub
+
+    Friend Overrides Sub Scale(ByVal factor As SizeF)
+        X1 = CInt(X1 * factor.Width) : X2 = CInt(X2 * factor.Width)
+        Y1 = CInt(Y1 * factor.Height) : Y2 = CInt(Y2 * factor.Height)
     End Sub
 End Class

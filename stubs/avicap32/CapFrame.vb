@@ -6,7 +6,7 @@ Public Class Frame
         Using g As Graphics = Graphics.FromImage(bmp)
             g.Clear(Color.DarkSlateGray)
             g.DrawRectangle(Pens.White, 10, 10, 299, 219)
-            g.DrawString(Date.Now.ToString("dd-MMM-yyyy HH:mm:ss.fff"), New Font(FontFamily.GenericSansSerif, 16), Brushes.White, 24, 100)
+            g.DrawString(Date.Now.ToString("dd-MMM-yyyy HH:mm:ss.fff"), New Font(FontFamily.GenericSansSerif, 14), Brushes.White, 20, 104)
         End Using
         ' Under Mono only a DataObject copied to the clipboard reads back as a Bitmap.
         Clipboard.SetDataObject(New DataObject(bmp), True)
