@@ -29,6 +29,8 @@ Partial Class MainScreen
         Me.SettingsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.BackupToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.EntryTransactionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ExitTransactionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip
         Me.stsMessage = New System.Windows.Forms.ToolStripStatusLabel
         Me.stsProgress = New System.Windows.Forms.ToolStripProgressBar
@@ -47,7 +49,7 @@ Partial Class MainScreen
         '
         'TransactionToolStripMenuItem
         '
-        Me.TransactionToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SlipLostToolStripMenuItem})
+        Me.TransactionToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EntryTransactionToolStripMenuItem, Me.ExitTransactionToolStripMenuItem, Me.SlipLostToolStripMenuItem})
         Me.TransactionToolStripMenuItem.Name = "TransactionToolStripMenuItem"
         Me.TransactionToolStripMenuItem.Size = New System.Drawing.Size(105, 22)
         Me.TransactionToolStripMenuItem.Text = "&Transaction"
@@ -57,6 +59,7 @@ Partial Class MainScreen
         Me.SlipLostToolStripMenuItem.Name = "SlipLostToolStripMenuItem"
         Me.SlipLostToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
         Me.SlipLostToolStripMenuItem.Text = "&Slip Lost"
+        '
         'UtilityToolStripMenuItem
         '
         Me.UtilityToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SettingsToolStripMenuItem, Me.BackupToolStripMenuItem})
@@ -75,6 +78,18 @@ Partial Class MainScreen
         Me.BackupToolStripMenuItem.Name = "BackupToolStripMenuItem"
         Me.BackupToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
         Me.BackupToolStripMenuItem.Text = "&Backup"
+        '
+        'EntryTransactionToolStripMenuItem
+        '
+        Me.EntryTransactionToolStripMenuItem.Name = "EntryTransactionToolStripMenuItem"
+        Me.EntryTransactionToolStripMenuItem.Size = New System.Drawing.Size(66, 22)
+        Me.EntryTransactionToolStripMenuItem.Text = "&Entry"
+        '
+        'ExitTransactionToolStripMenuItem
+        '
+        Me.ExitTransactionToolStripMenuItem.Name = "ExitTransactionToolStripMenuItem"
+        Me.ExitTransactionToolStripMenuItem.Size = New System.Drawing.Size(90, 22)
+        Me.ExitTransactionToolStripMenuItem.Text = "Exi&t Vehicle"
         '
         'ExitToolStripMenuItem
         '
@@ -126,6 +141,8 @@ Partial Class MainScreen
     End Sub
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EntryTransactionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitTransactionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents stsMessage As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents stsProgress As System.Windows.Forms.ToolStripProgressBar
