@@ -134,5 +134,152 @@ Partial Public Class DayTransactionReport
         lreader.Close()
     End Sub
 
+    Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
+        Call PickDetails()
+    End Sub
+
+    ''' <summary>The TrnId of the selected row, 0 for a blank row or none.</summary>
+    Private Function SelectedTrnId() As Long
+        If Grid.CurrentRow Is Nothing Then Return 0
+        Return Val(Grid.Item(0, Grid.CurrentRow.Index).Value & "")
+    End Function
+
+    ''' <summary>
+    ''' Shows the selected row's entry and exit pictures from Trn; a picture not stored leaves its
+    ''' box empty. It reads with a reader of its own, apart from the form's lreader.
+    ''' </summary>
+    Private Sub FillImage()
+        Dim lCmd As SqlCommand
+        Dim lImgReader As SqlDataReader
+        PicEntry.Image = Nothing
+        PicExit.Image = Nothing
+        If SelectedTrnId() = 0 Then Exit Sub
+        If db.State = ConnectionState.Closed Then Connect()
+        lCmd = New SqlCommand("Select EntryImage,ExitImage from Trn where TrnId = @TrnId", db)
+        lCmd.Parameters.Add(New SqlParameter("@TrnId", SqlDbType.Int)).Value = CInt(SelectedTrnId())
+        lImgReader = lCmd.ExecuteReader
+        Do While lImgReader.Read
+            If Not IsDBNull(lImgReader.Item("EntryImage")) Then PicEntry.Image = Image.FromStream(New IO.MemoryStream(CType(lImgReader.Item("EntryImage"), Byte())))
+            If Not IsDBNull(lImgReader.Item("ExitImage")) Then PicExit.Image = Image.FromStream(New IO.MemoryStream(CType(lImgReader.Item("ExitImage"), Byte())))
+        Loop
+        lImgReader.Close()
+    End Sub
+
+    Private Sub Grid_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Grid.SelectionChanged, Grid.Click
+        Call FillImage()
+    End Sub
+
+    Private Sub Grid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Grid.KeyDown
+        ' Enter keeps the selected row, instead of stepping to the next, and goes on to its slip.
+        If e.KeyCode = Keys.Enter Then
+            e.Handled = True
+            cmdPrintSlip.Focus()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Enter moves on to the next filter and Up back to the one before; Up does not also step a
+    ''' date or time.
+    ''' </summary>
+    Private Sub DtpFrom_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DtpFrom.KeyDown, Dtpto.KeyDown, DtpTF.KeyDown, DtpTT.KeyDown, chkpending.KeyDown, txtVehicleno.KeyDown
+        Checkkeyvalue(e)
+        If e.KeyCode = Keys.Up Then e.SuppressKeyPress = True
+    End Sub
+
+    Private Sub cmbVehicletype_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbVehicletype.KeyDown
+        ' Up and Down choose the type, so only Enter moves on.
+        If e.KeyCode = Keys.Enter Then SendKeys.Send("{tab}")
+    End Sub
+
+    ' iFocus is 0 while the first filter holds the focus, so Exit closes the form; once the focus
+    ' has moved on it is 1, and Exit clears the results and comes back here. A mouse click on Exit
+    ' takes the focus from here too (Exit is then already the active control): that click closes.
+    Private Sub DtpFrom_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles DtpFrom.GotFocus
+        iFocus = 0
+    End Sub
+
+    Private Sub DtpFrom_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles DtpFrom.LostFocus
+        If Me.ActiveControl IsNot cmdExit Then iFocus = 1
+    End Sub
+
+    Private Sub txtVehicleno_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtVehicleno.GotFocus
+        SelText(txtVehicleno)
+        iFocus = 1
+    End Sub
+
+    Private Sub txtVehicleno_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtVehicleno.KeyPress
+        e.KeyChar = UCase(e.KeyChar)
+    End Sub
+
+    Private Sub Dtpto_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Dtpto.Validating
+        If Dtpto.Value.Date < DtpFrom.Value.Date Then
+            MsgBox("To Date can not be before From Date !!!", MsgBoxStyle.Information)
+            e.Cancel = True
+        End If
+    End Sub
+
+    Private Sub cmdPrintSlip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintSlip.Click
+        ' The selected row's slip is printed again as the Entry screen prints it.
+        If SelectedTrnId() <> 0 Then SlipPrinting(SelectedTrnId(), "SlipPrinting.rpt")
+    End Sub
+
+    ''' <summary>
+    ''' Stages the listed rows, in the grid's order, in TempReportTable under this machine's mark
+    ''' and this form's name (replacing what was staged there before) for ExcelReport.
+    ''' </summary>
+    Private Sub cmdPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrint.Click
+        Dim lCmd As SqlCommand
+        If db.State = ConnectionState.Closed Then Connect()
+        lCmd = New SqlCommand("delete from tempreporttable where sysmark = @SysMark and repmark = @RepMark", db)
+        lCmd.Parameters.AddWithValue("@SysMark", gMachineName & sysip)
+        lCmd.Parameters.AddWithValue("@RepMark", Me.Name)
+        lCmd.ExecuteNonQuery()
+        strsql = "insert into tempreporttable (sysmark,repmark,intfield1,intfield2,strfield1,strfield2,strfield3,strfield4,decfield1) " & _
+                 "values (@SysMark,@RepMark,@TrnId,@Order,@Type,@VehicleNo,@Entry,@Exit,@Amount)"
+        irow = 0
+        Do While irow < Grid.RowCount AndAlso Grid.Item(0, irow).Value IsNot Nothing
+            lCmd = New SqlCommand(strsql, db)
+            With lCmd.Parameters
+                .AddWithValue("@SysMark", gMachineName & sysip)
+                .AddWithValue("@RepMark", Me.Name)
+                .AddWithValue("@TrnId", Grid.Item(0, irow).Value)
+                .AddWithValue("@Order", irow + 1)
+                .AddWithValue("@Type", Grid.Item(3, irow).Value & "")
+                .AddWithValue("@VehicleNo", Grid.Item(4, irow).Value & "")
+                .AddWithValue("@Entry", Grid.Item(1, irow).Value & "")
+                .AddWithValue("@Exit", Grid.Item(2, irow).Value & "")
+                .AddWithValue("@Amount", Grid.Item(5, irow).Value)
+            End With
+            lCmd.ExecuteNonQuery()
+            irow += 1
+        Loop
+        Call ExcelReport()
+    End Sub
+
+    ''' <summary>
+    ''' Prints the summary of the period last listed, on the date PickDetails matched (the exit date
+    ''' in parking mode 1), the way SlipPrinting prints a slip.
+    ''' </summary>
+    Private Sub cmdPrintSumm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintSumm.Click
+        Dim View As frmViewReport
+        gRPT.FileName = My.Application.Info.DirectoryPath & "\Reports\DaySummary.rpt"
+        ShowHideMessage(True, "R", "")
+        GenDsn()
+        gRPT.RecordSelectionFormula = "{Trn." & IIf(gParkingMode = 1, "ExitDate", "EntryDate") & "} in DateTime(" & Format(lDatefrom, "yyyy,M,d,H,m,s") & ") to DateTime(" & Format(lDateto, "yyyy,M,d,H,m,s") & ")"
+        gRPT.ReportDefinition.ReportObjects.Item("CompName").Text = gCompName
+        gRPT.ReportDefinition.ReportObjects.Item("CompAddress").Text = gCompAddress
+        gRPT.ReportDefinition.ReportObjects.Item("Period").Text = "From : " & Format(lDatefrom, "dd-MM-yyyy hh:mm tt") & "   To : " & Format(lDateto, "dd-MM-yyyy hh:mm tt")
+
+        If gPrintDestination = 0 Then
+            View = frmViewReport
+            View.crvView.ReportSource = gRPT
+            View.Show()
+            View = Nothing
+        ElseIf gPrintDestination = 1 Then
+            gRPT.PrintToPrinter(1, True, 0, 0)
+        End If
+        ShowHideMessage(False, "D", "")
+    End Sub
+
 
 End Class

@@ -140,4 +140,28 @@ s:      Select Case Err.Number
 
     End Sub
 
+    ' Rows 1 to 5 (company, address, period) are merged over A:F; they and the header row 6 are
+    ' centred (-4108).
+    Sub SheetHAlign()
+        wSheet.Range("A1:F6").HorizontalAlignment = -4108
+    End Sub
+
+    ' The company name is large; the title rows and the header row are bold.
+    Sub SheetFont()
+        wSheet.Range("A1:F1").Font.Size = 14
+        wSheet.Range("A1:F6").Font.Bold = True
+    End Sub
+
+    ' The header row gets the same four continuous edges as the data rows.
+    Sub SheetBorders()
+        For vI = 7 To 10
+            wSheet.Range("A6:F6").Borders(vI).LineStyle = 1
+        Next
+    End Sub
+
+    Sub RowHeight()
+        wSheet.Rows(1).RowHeight = 24
+        wSheet.Rows(6).RowHeight = 20
+    End Sub
+
 End Class

@@ -23,6 +23,8 @@ Partial Class MainScreen
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
+        Me.ReportToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.DayTransactionReportToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip
         Me.stsMessage = New System.Windows.Forms.ToolStripStatusLabel
@@ -34,11 +36,24 @@ Partial Class MainScreen
         'MenuStrip1
         '
         Me.MenuStrip1.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExitToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ReportToolStripMenuItem, Me.ExitToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(1016, 26)
         Me.MenuStrip1.TabIndex = 0
+        '
+        'ReportToolStripMenuItem
+        '
+        Me.ReportToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DayTransactionReportToolStripMenuItem})
+        Me.ReportToolStripMenuItem.Name = "ReportToolStripMenuItem"
+        Me.ReportToolStripMenuItem.Size = New System.Drawing.Size(67, 22)
+        Me.ReportToolStripMenuItem.Text = "&Report"
+        '
+        'DayTransactionReportToolStripMenuItem
+        '
+        Me.DayTransactionReportToolStripMenuItem.Name = "DayTransactionReportToolStripMenuItem"
+        Me.DayTransactionReportToolStripMenuItem.Size = New System.Drawing.Size(246, 22)
+        Me.DayTransactionReportToolStripMenuItem.Text = "&Day Transaction Report"
         '
         'ExitToolStripMenuItem
         '
@@ -93,4 +108,6 @@ Partial Class MainScreen
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents stsMessage As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents stsProgress As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents ReportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DayTransactionReportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 End Class
