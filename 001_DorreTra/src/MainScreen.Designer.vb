@@ -28,6 +28,8 @@ Partial Class MainScreen
         Me.UtilityToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.SettingsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.BackupToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ReportToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.DayTransactionReportToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.EntryTransactionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ExitTransactionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -41,7 +43,7 @@ Partial Class MainScreen
         'MenuStrip1
         '
         Me.MenuStrip1.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TransactionToolStripMenuItem, Me.UtilityToolStripMenuItem, Me.ExitToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TransactionToolStripMenuItem, Me.ReportToolStripMenuItem, Me.UtilityToolStripMenuItem, Me.ExitToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(1016, 26)
@@ -90,6 +92,18 @@ Partial Class MainScreen
         Me.ExitTransactionToolStripMenuItem.Name = "ExitTransactionToolStripMenuItem"
         Me.ExitTransactionToolStripMenuItem.Size = New System.Drawing.Size(90, 22)
         Me.ExitTransactionToolStripMenuItem.Text = "Exi&t Vehicle"
+        'ReportToolStripMenuItem
+        '
+        Me.ReportToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DayTransactionReportToolStripMenuItem})
+        Me.ReportToolStripMenuItem.Name = "ReportToolStripMenuItem"
+        Me.ReportToolStripMenuItem.Size = New System.Drawing.Size(67, 22)
+        Me.ReportToolStripMenuItem.Text = "&Report"
+        '
+        'DayTransactionReportToolStripMenuItem
+        '
+        Me.DayTransactionReportToolStripMenuItem.Name = "DayTransactionReportToolStripMenuItem"
+        Me.DayTransactionReportToolStripMenuItem.Size = New System.Drawing.Size(246, 22)
+        Me.DayTransactionReportToolStripMenuItem.Text = "&Day Transaction Report"
         '
         'ExitToolStripMenuItem
         '
@@ -151,4 +165,6 @@ Partial Class MainScreen
     Friend WithEvents UtilityToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BackupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DayTransactionReportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 End Class
