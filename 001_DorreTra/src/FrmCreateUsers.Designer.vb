@@ -161,11 +161,13 @@ Partial Class frmCreateUsers
         Me.Column7.HeaderText = ""
         Me.Column7.Name = "Column7"
         Me.Column7.Width = 200
+        Me.Column7.Visible = False
         '
         'copy
         '
         Me.copy.HeaderText = "Column8"
         Me.copy.Name = "copy"
+        Me.copy.Visible = False
         '
         'GpbSave
         '

@@ -20,6 +20,11 @@ Public Class frmCreateUsers
         End If
     End Sub
 
+    Private Sub FrmCreateUsers_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' Mono validates every box before a form closes, and the empty entry boxes refuse.
+        e.Cancel = False
+    End Sub
+
     Private Sub CmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdAdd.Click
         GpbSave.Enabled = True
         Me.txtUserName.Focus()

@@ -386,6 +386,7 @@ Err_Handler:
 
                 LSqlQuery = "insert into securitylevel(username,code,status) values ('" & Replace(Trim(LUserName), "'", "''") & "'," & _
                                 Lcode & ",'" & EncryptSecurityLevel("E", LstatusLevel, Lcode, LUserName) & "')"
+                gClsDA.InsertUpdateDeleteRecord(LSqlQuery, lSqlTransaction, 0)
 
                 If LstatusLevel = "N" Then
                     SecurityLock = True

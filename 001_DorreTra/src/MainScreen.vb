@@ -4,8 +4,42 @@
 ''' </summary>
 Public Class MainScreen
 
+    ' Security codes, one a screen (group / subgroup / description in frmSecurityLevel); 9 is never
+    ' listed by frmSecurityLevel, so it is not used:
+    '   TRANSACTION / TRANSACTION: 1 Entry, 2 Exit, 3 Slip Lost
+    '   REPORT / REPORT:           4 Day Transaction Report
+    '   OTHERS / MASTER:           5 Vehicle Type
+    '   OTHERS / UTILITY:          6 Users, 7 Change User, 8 Settings, 10 Backup
     Private Sub MainScreen_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.Text = gCompName
+        AddSecurity("TRANSACTION", "TRANSACTION", "ENTRY", 1)
+        AddSecurity("TRANSACTION", "TRANSACTION", "EXIT", 2)
+        AddSecurity("TRANSACTION", "TRANSACTION", "SLIP LOST", 3)
+        AddSecurity("REPORT", "REPORT", "DAY TRANSACTION REPORT", 4)
+        AddSecurity("OTHERS", "MASTER", "VEHICLE TYPE", 5)
+        AddSecurity("OTHERS", "UTILITY", "USERS", 6)
+        AddSecurity("OTHERS", "UTILITY", "CHANGE USER", 7)
+        AddSecurity("OTHERS", "UTILITY", "SETTINGS", 8)
+        AddSecurity("OTHERS", "UTILITY", "BACKUP", 10)
+    End Sub
+
+    ''' <summary>Whether the user may open the screen of this security code; says so when not.</summary>
+    Private Function Allowed(ByVal LCode As Integer) As Boolean
+        Allowed = Not SecurityLock(gUser, LCode)
+        If Not Allowed Then MsgBox("Access Denied", MsgBoxStyle.Critical)
+    End Function
+
+    Private Sub UsersToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UsersToolStripMenuItem.Click
+        If Allowed(6) Then ShowForm(frmCreateUsers, Me)
+    End Sub
+
+    Private Sub ChangeUserToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeUserToolStripMenuItem.Click
+        If Allowed(7) Then ShowForm(frmChangeUser, Me)
+    End Sub
+
+    Private Sub MainScreen_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' Mono validates every box of every open screen before closing; an empty one is no reason to stay.
+        e.Cancel = False
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click

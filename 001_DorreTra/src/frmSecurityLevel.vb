@@ -266,6 +266,8 @@ Public Class frmSecurityLevel
     End Sub
 
     Private Sub GridGroup_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridGroup.SelectionChanged
+        ' Under Mono, closing this MDI child clears the selection, leaving no current row to read.
+        If GridGroup.CurrentRow Is Nothing Then Exit Sub
         GridGroupCLick()
     End Sub
 
