@@ -26,6 +26,8 @@ Partial Class MainScreen
         Me.TransactionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.SlipLostToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.UtilityToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.UsersToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ChangeUserToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.SettingsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.BackupToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ReportToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -64,10 +66,22 @@ Partial Class MainScreen
         '
         'UtilityToolStripMenuItem
         '
-        Me.UtilityToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SettingsToolStripMenuItem, Me.BackupToolStripMenuItem})
+        Me.UtilityToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.UsersToolStripMenuItem, Me.ChangeUserToolStripMenuItem, Me.SettingsToolStripMenuItem, Me.BackupToolStripMenuItem})
         Me.UtilityToolStripMenuItem.Name = "UtilityToolStripMenuItem"
         Me.UtilityToolStripMenuItem.Size = New System.Drawing.Size(67, 22)
         Me.UtilityToolStripMenuItem.Text = "&Utility"
+        '
+        'UsersToolStripMenuItem
+        '
+        Me.UsersToolStripMenuItem.Name = "UsersToolStripMenuItem"
+        Me.UsersToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
+        Me.UsersToolStripMenuItem.Text = "&Users"
+        '
+        'ChangeUserToolStripMenuItem
+        '
+        Me.ChangeUserToolStripMenuItem.Name = "ChangeUserToolStripMenuItem"
+        Me.ChangeUserToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
+        Me.ChangeUserToolStripMenuItem.Text = "&Change User"
         '
         'SettingsToolStripMenuItem
         '
@@ -92,6 +106,7 @@ Partial Class MainScreen
         Me.ExitTransactionToolStripMenuItem.Name = "ExitTransactionToolStripMenuItem"
         Me.ExitTransactionToolStripMenuItem.Size = New System.Drawing.Size(90, 22)
         Me.ExitTransactionToolStripMenuItem.Text = "Exi&t Vehicle"
+        '
         'ReportToolStripMenuItem
         '
         Me.ReportToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DayTransactionReportToolStripMenuItem})
@@ -163,6 +178,8 @@ Partial Class MainScreen
     Friend WithEvents TransactionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SlipLostToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents UtilityToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UsersToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChangeUserToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BackupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ReportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
