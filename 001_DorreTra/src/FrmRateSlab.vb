@@ -16,11 +16,6 @@ Public Class frmRateSlab
     Private mStrSQL As String
     Private mSQLTran As SqlTransaction
 
-    Private Sub frmRateSlab_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
-        Me.Dispose(True)
-        Me.Close()
-    End Sub
-
     Private Sub frmRateSlab_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         If e.KeyChar() = Chr(27) Then
             Me.Close()
@@ -114,7 +109,7 @@ Public Class frmRateSlab
             SaveItems()
             Me.Dispose(True)
             ' Reloads the rate list on the vehicle type screen after the commit.
-            frmVehicleType.PickRateDetails()
+            VehicleType.PickRateDetails()
             Me.Close()
             Exit Sub
         End If

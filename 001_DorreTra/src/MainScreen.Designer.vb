@@ -24,6 +24,8 @@ Partial Class MainScreen
     Private Sub InitializeComponent()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.MasterToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.VehicleTypeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip
         Me.stsMessage = New System.Windows.Forms.ToolStripStatusLabel
         Me.stsProgress = New System.Windows.Forms.ToolStripProgressBar
@@ -34,11 +36,24 @@ Partial Class MainScreen
         'MenuStrip1
         '
         Me.MenuStrip1.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExitToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MasterToolStripMenuItem, Me.ExitToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(1016, 26)
         Me.MenuStrip1.TabIndex = 0
+        '
+        'MasterToolStripMenuItem
+        '
+        Me.MasterToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.VehicleTypeToolStripMenuItem})
+        Me.MasterToolStripMenuItem.Name = "MasterToolStripMenuItem"
+        Me.MasterToolStripMenuItem.Size = New System.Drawing.Size(70, 22)
+        Me.MasterToolStripMenuItem.Text = "&Master"
+        '
+        'VehicleTypeToolStripMenuItem
+        '
+        Me.VehicleTypeToolStripMenuItem.Name = "VehicleTypeToolStripMenuItem"
+        Me.VehicleTypeToolStripMenuItem.Size = New System.Drawing.Size(170, 22)
+        Me.VehicleTypeToolStripMenuItem.Text = "&Vehicle Type"
         '
         'ExitToolStripMenuItem
         '
@@ -93,4 +108,6 @@ Partial Class MainScreen
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents stsMessage As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents stsProgress As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents MasterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VehicleTypeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 End Class

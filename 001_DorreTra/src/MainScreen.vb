@@ -8,6 +8,10 @@ Public Class MainScreen
         Me.Text = gCompName
     End Sub
 
+    Private Sub VehicleTypeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VehicleTypeToolStripMenuItem.Click
+        ShowForm(VehicleType, Me)
+    End Sub
+
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         Me.Close()
     End Sub
