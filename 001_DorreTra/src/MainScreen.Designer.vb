@@ -35,6 +35,8 @@ Partial Class MainScreen
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.EntryTransactionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ExitTransactionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.MasterToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.VehicleTypeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip
         Me.stsMessage = New System.Windows.Forms.ToolStripStatusLabel
         Me.stsProgress = New System.Windows.Forms.ToolStripProgressBar
@@ -45,7 +47,7 @@ Partial Class MainScreen
         'MenuStrip1
         '
         Me.MenuStrip1.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TransactionToolStripMenuItem, Me.ReportToolStripMenuItem, Me.UtilityToolStripMenuItem, Me.ExitToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TransactionToolStripMenuItem, Me.MasterToolStripMenuItem, Me.ReportToolStripMenuItem, Me.UtilityToolStripMenuItem, Me.ExitToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(1016, 26)
@@ -120,6 +122,19 @@ Partial Class MainScreen
         Me.DayTransactionReportToolStripMenuItem.Size = New System.Drawing.Size(246, 22)
         Me.DayTransactionReportToolStripMenuItem.Text = "&Day Transaction Report"
         '
+        'MasterToolStripMenuItem
+        '
+        Me.MasterToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.VehicleTypeToolStripMenuItem})
+        Me.MasterToolStripMenuItem.Name = "MasterToolStripMenuItem"
+        Me.MasterToolStripMenuItem.Size = New System.Drawing.Size(70, 22)
+        Me.MasterToolStripMenuItem.Text = "&Master"
+        '
+        'VehicleTypeToolStripMenuItem
+        '
+        Me.VehicleTypeToolStripMenuItem.Name = "VehicleTypeToolStripMenuItem"
+        Me.VehicleTypeToolStripMenuItem.Size = New System.Drawing.Size(170, 22)
+        Me.VehicleTypeToolStripMenuItem.Text = "&Vehicle Type"
+        '
         'ExitToolStripMenuItem
         '
         Me.ExitToolStripMenuItem.Name = "ExitToolStripMenuItem"
@@ -184,4 +199,6 @@ Partial Class MainScreen
     Friend WithEvents BackupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ReportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DayTransactionReportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MasterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VehicleTypeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 End Class

@@ -61,6 +61,10 @@ Public Class MainScreen
         If Allowed(4) Then ShowForm(DayTransactionReport, Me)
     End Sub
 
+    Private Sub VehicleTypeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VehicleTypeToolStripMenuItem.Click
+        If Allowed(5) Then ShowForm(VehicleType, Me)
+    End Sub
+
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         Me.Close()
     End Sub
