@@ -28,6 +28,9 @@ Public Module Db
         DeclarationAndConnect.dbMaster.Close()
         Shell("bash", "stubs/sqlserver/start.sh --reset")
         gDBaseName = "parking"
+        ' As after the seeded MASTER's login, for the tests that do not log in themselves.
+        gUser = "MASTER"
+        gMasterRights = "Y"
     End Sub
 
     ''' <summary>Runs SQL with psql against the server and database that ServerName.txt names.</summary>
