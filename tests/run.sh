@@ -10,4 +10,4 @@ fi
 export LANG=C MONO_IOMAP=all MONO_REGISTRY_PATH=/tmp/dorretra-registry
 # Mono's registry gets the Windows user-profile key in which the login screen sets the short date.
 mkdir -p "$MONO_REGISTRY_PATH/Users/s-1-5-21-1000000000-1000000000-1000000000-1001/control panel/international"
-dotnet test Parking.slnx -m:1 -nodeReuse:false --disable-build-servers
+dotnet test Parking.slnx -m:1 -nodeReuse:false --disable-build-servers --blame-hang-timeout 5m --blame-hang-dump-type none
