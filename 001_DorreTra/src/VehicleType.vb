@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' The vehicle-type list: the types with their charges in the entry screen's order, narrowed by
 ''' txtSearch, and the rate slabs of the selected type. VehicleMaster and frmRateSlab reload it

@@ -1,6 +1,5 @@
 ' Stands in for System.Data.SqlClient.SqlCommand (SQL Server's client): the statement is translated
 ' from SQL Server's dialect (SqlDialect) and run by Npgsql; BACKUP DATABASE runs pg_dump.
-Imports System.Text.RegularExpressions
 
 Namespace Global.System.Data.SqlClient
     Public Class SqlCommand

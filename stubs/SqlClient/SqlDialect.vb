@@ -1,6 +1,5 @@
 ' Stands in for SQL Server itself, where PostgreSQL differs: maps the connection string, translates the
 ' parts of SQL Server's dialect that DorreTra sends and PostgreSQL lacks, and backs a database up.
-Imports System.Text.RegularExpressions
 
 Namespace Global.System.Data.SqlClient
     Friend Module SqlDialect

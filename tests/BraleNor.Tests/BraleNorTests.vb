@@ -1,8 +1,3 @@
-Imports System.ComponentModel
-Imports K = BraleNor.BraleNor._CheckKey
-Imports V = BraleNor.BraleNor._CheckValidation
-Imports S = BraleNor.BraleNor._DateSeparator
-
 ' Drives the control through its own event methods, as the form's message loop would.
 Public Class Box
     Inherits BraleNor.BraleNor

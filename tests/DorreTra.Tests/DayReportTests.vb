@@ -1,5 +1,3 @@
-Imports System.Drawing
-
 ''' <summary>
 ''' The day transaction report (issue 7's jobs), opened from the main screen's Report menu after a
 ''' login, on today's entries and exits put into Trn with drawn pictures.

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The gate screens (issue 5), opened from MainScreen's menu: vehicle entry and vehicle exit, with two
 ''' vehicle types (CAR 20 and SCOOTER 10 every day; SCOOTER's hourly slabs) and the settings as the

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>Settings and backup (issue 9): the Utility menu's screens, and where slips go.</summary>
 Public Class SettingsTests
     Public Sub New()

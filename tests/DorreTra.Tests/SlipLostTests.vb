@@ -1,6 +1,3 @@
-Imports System.Drawing
-Imports System.Reflection
-
 ''' <summary>The slip-lost screen (issue 6): an open ticket closed on the owner's details and picture.</summary>
 Public Class SlipLostTests
     Public Sub New()

@@ -1,7 +1,3 @@
-Imports System.Collections.Concurrent
-Imports System.Reflection
-Imports System.Threading
-
 ''' <summary>
 ''' Runs each test body on one long-lived UI thread, where the program's default form instances
 ''' and module state live, and answers the modal boxes the screens raise while a body runs.

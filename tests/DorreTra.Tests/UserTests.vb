@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>Users, security levels and change user (issue 8's jobs), through MainScreen's Utility menu.</summary>
 Public Class UserTests
     Public Sub New()

@@ -1,6 +1,3 @@
-Imports System.ComponentModel
-Imports System.Reflection
-
 ''' <summary>
 ''' Vehicle types (issue 4): the list screen opened from MainScreen's menu, VehicleMaster for adding
 ''' and modifying, and frmRateSlab for the slabs, on the database stand-in reset to its seed.
