@@ -36,6 +36,8 @@ Public Module Ui
     End Sub
 
     Private Sub Serve()
+        ' An exception in a screen's event fails the test that caused it, rather than waiting in a dialog.
+        Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
         Dim Poll As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler Poll.Tick, AddressOf Answer
         Poll.Start()
