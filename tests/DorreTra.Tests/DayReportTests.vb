@@ -24,22 +24,9 @@ Public Class DayReportTests
         Return When_.ToString("yyyy-MM-dd HH:mm")
     End Function
 
-    Private Shared Function Picture(ByVal Colour As Color) As String
-        Using Frame As New Bitmap(32, 24), Stream As New IO.MemoryStream
-            Graphics.FromImage(Frame).Clear(Colour)
-            Frame.Save(Stream, Imaging.ImageFormat.Png)
-            Return "decode('" & BitConverter.ToString(Stream.ToArray).Replace("-", "") & "','hex')"
-        End Using
-    End Function
-
     ''' <summary>Logs in and opens the report from the Report menu, as a user does.</summary>
     Private Shared Function Open(Optional ByVal Password As String = "MASTERPWD") As DayTransactionReport
-        gUser = ""
-        gRemVeh = False
-        Dim Login As New LoginForm
-        Login.Show()
-        Login.txtPass.Text = Password
-        Login.OK.PerformClick()
+        Login(Password)
         DorreTra.My.MyProject.Forms.MainScreen.DayTransactionReportToolStripMenuItem.PerformClick()
         Return DorreTra.My.MyProject.Forms.DayTransactionReport
     End Function

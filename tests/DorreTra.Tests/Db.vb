@@ -33,6 +33,15 @@ Public Module Db
         gMasterRights = "Y"
     End Sub
 
+    ''' <summary>A drawn picture of one colour, as an SQL bytea literal for a stored camera frame.</summary>
+    Public Function Picture(ByVal Colour As Color) As String
+        Using Frame As New Bitmap(32, 24), Stream As New IO.MemoryStream
+            Graphics.FromImage(Frame).Clear(Colour)
+            Frame.Save(Stream, Imaging.ImageFormat.Png)
+            Return "decode('" & BitConverter.ToString(Stream.ToArray).Replace("-", "") & "','hex')"
+        End Using
+    End Function
+
     ''' <summary>Runs SQL with psql against the server and database that ServerName.txt names.</summary>
     Public Function Value(ByVal Sql As String) As String
         Dim Server() As String = IO.File.ReadAllLines(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ServerName.txt"))

@@ -20,10 +20,6 @@ Public Class GateTests
         Return DorreTra.My.MyProject.Forms.MainScreen
     End Function
 
-    Private Shared Sub Press(ByVal Box As Control, ByVal Key As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Box, {New KeyEventArgs(Key)})
-    End Sub
-
     ''' <summary>The newest job of a report in the printer folder.</summary>
     Private Shared Function Printed(ByVal Report As String) As String
         Dim Jobs = IO.Directory.GetFiles(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Printer"), Report & "-*.txt")
@@ -41,10 +37,10 @@ Public Class GateTests
                    Dim Entry As EntryTransaction = DorreTra.My.MyProject.Forms.EntryTransaction
                    Assert.False(Screen.ExitTransactionToolStripMenuItem.Enabled)
                    Assert.Equal({"CAR", "20"}, {Entry.Grid.Item(1, 0).Value, Entry.txtAmt.Text})
-                   Press(Entry.txtVehicleno, Keys.Down)
+                   Raise(Entry.txtVehicleno, "OnKeyDown", New KeyEventArgs(Keys.Down))
                    Assert.Equal({"SCOOTER", "10"}, {Entry.Grid.CurrentRow.Cells(1).Value, Entry.txtAmt.Text})
                    Dim Typed As New KeyPressEventArgs("k"c)
-                   GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Entry.txtVehicleno, {Typed})
+                   Raise(Entry.txtVehicleno, "OnKeyPress", Typed)
                    Assert.Equal("K"c, Typed.KeyChar)
                    Entry.txtVehicleno.Text = "KA01AB1234"
                    Ui.Reply("Yes")
@@ -90,7 +86,7 @@ Public Class GateTests
         Screen.ExitTransactionToolStripMenuItem.PerformClick()
         Dim Leave As Exit_Transaction = DorreTra.My.MyProject.Forms.Exit_Transaction
         Leave.txtInvno.Text = "100001"
-        Press(Leave.txtInvno, Keys.Return)
+        Raise(Leave.txtInvno, "OnKeyDown", New KeyEventArgs(Keys.Return))
         Return Leave
     End Function
 
@@ -108,7 +104,7 @@ Public Class GateTests
                    Assert.Equal("t|t|2|" & Val(Minutes) & "|22.00", Db.Value("select length(exitimage) > 1000, exitdate is not null, totalh, totalm, amount from trn"))
                    Assert.Contains("{Trn.trnid} = 100001", Printed("ExitSlipPrinting"))
                    Leave.txtInvno.Text = "100001"
-                   Press(Leave.txtInvno, Keys.Return)
+                   Raise(Leave.txtInvno, "OnKeyDown", New KeyEventArgs(Keys.Return))
                    Assert.Equal("Serial Number Not Found !!!", Ui.Said.Last)
                    Leave.CmdExit.PerformClick()
                    Assert.True(Screen.EntryTransactionToolStripMenuItem.Enabled)

@@ -4,16 +4,6 @@ Public Class LoginTests
         Db.Reset()
     End Sub
 
-    Private Shared Function Login(ByVal Password As String) As LoginForm
-        gUser = ""
-        gRemVeh = False
-        Dim Screen As New LoginForm
-        Screen.Show()
-        Screen.txtPass.Text = Password
-        Screen.OK.PerformClick()
-        Return Screen
-    End Function
-
     <Fact>
     Public Sub ListsTheSeededCompany()
         Ui.Run(Sub()

@@ -8,7 +8,7 @@ Public Class SettingsTests
     Private Shared Sub OpenProgrammeSettings(ByVal Main As MainScreen)
         Main.SettingsToolStripMenuItem.PerformClick()
         Dim Items As ListView = DorreTra.My.MyProject.Forms.frmSettings.lvItems
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Items, {EventArgs.Empty})
+        Raise(Items, "OnClick", EventArgs.Empty)
     End Sub
 
     <Fact>
@@ -49,10 +49,7 @@ Public Class SettingsTests
         If IO.Directory.Exists(Printer) Then IO.Directory.Delete(Printer, True)
         Ui.Run(Sub()
                    DorreTra.My.MyProject.Forms.frmViewReport = Nothing
-                   Dim Screen As New LoginForm
-                   Screen.Show()
-                   Screen.txtPass.Text = "MASTERPWD"
-                   Screen.OK.PerformClick()
+                   Login("MASTERPWD")
                    SlipPrinting(7, "SlipPrinting.rpt")
                    If PrintDest = 0 Then
                        Dim View As frmViewReport = DorreTra.My.MyProject.Forms.frmViewReport

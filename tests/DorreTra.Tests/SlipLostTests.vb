@@ -4,23 +4,14 @@ Public Class SlipLostTests
         Db.Reset()
     End Sub
 
-    Private Shared Sub PressEnter(ByVal Box As Control)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Box, {New KeyEventArgs(Keys.Enter)})
-    End Sub
-
     <Fact>
     Public Sub SaveStoresTheOwnerAndClosesTheTicket()
-        Dim Drawn As New IO.MemoryStream
-        Using Entry As New Bitmap(64, 48)
-            Graphics.FromImage(Entry).Clear(Color.Green)
-            Entry.Save(Drawn, Imaging.ImageFormat.Png)
-        End Using
-        Db.Value("insert into vehicletype (name) values ('CAR'); insert into trn (trnid, entrydate, vehicletype, vehicleno, amount, entryimage) values (7, now(), 1, 'KA01AB1234', 20, decode('" & BitConverter.ToString(Drawn.ToArray).Replace("-", "") & "', 'hex'))")
+        Db.Value("insert into vehicletype (name) values ('CAR'); insert into trn (trnid, entrydate, vehicletype, vehicleno, amount, entryimage) values (7, now(), 1, 'KA01AB1234', 20, " & Picture(Color.Green) & ")")
         Ui.Run(Sub()
                    Dim Screen As frmSlipLost = DorreTra.My.MyProject.Forms.frmSlipLost
                    Screen.Show()
                    Screen.txtInvno.Text = "7"
-                   PressEnter(Screen.txtInvno)
+                   Raise(Screen.txtInvno, "OnKeyDown", New KeyEventArgs(Keys.Enter))
                    Assert.Equal("KA01AB1234 CAR", Screen.lblvehicleno.Text & " " & Screen.lblvehicletype.Text)
                    Assert.NotNull(Screen.PicEntry.Image)
                    Screen.cmdCapture.PerformClick()
@@ -34,7 +25,7 @@ Public Class SlipLostTests
                    Screen.cmdSave.PerformClick()
                    Assert.True(Screen.txtInvno.Enabled AndAlso Screen.txtInvno.Text = "" AndAlso Not Screen.cmdSave.Enabled)
                    Screen.txtInvno.Text = "7"
-                   PressEnter(Screen.txtInvno)
+                   Raise(Screen.txtInvno, "OnKeyDown", New KeyEventArgs(Keys.Enter))
                    Assert.Contains("Vehicle of Bill No. 7 already Exit from Parking", Ui.Said)
                    Screen.Close()
                End Sub)

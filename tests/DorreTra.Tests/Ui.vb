@@ -56,6 +56,23 @@ Public Module Ui
         Next
     End Sub
 
+    ''' <summary>Raises a control's protected On... event method, as a key, click or focus change would.</summary>
+    Public Sub Raise(ByVal Target As Control, ByVal Method As String, ByVal Args As EventArgs)
+        GetType(Control).GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {Args})
+    End Sub
+
+    ''' <summary>Opens the login screen, types the password and presses OK, as at the program's start.</summary>
+    Public Function Login(ByVal Password As String) As LoginForm
+        gUser = ""
+        gRemVeh = False
+        dbMaster.Close()
+        Dim Screen As New LoginForm
+        Screen.Show()
+        Screen.txtPass.Text = Password
+        Screen.OK.PerformClick()
+        Return Screen
+    End Function
+
     ''' <summary>Lets the shown forms handle their events for a while.</summary>
     Public Sub Pump(Optional ByVal Milliseconds As Integer = 300)
         Dim Until As Date = Now.AddMilliseconds(Milliseconds)

@@ -4,26 +4,12 @@ Public Class UserTests
         Db.Reset()
     End Sub
 
-    Private Shared Function Login(ByVal Password As String) As MainScreen
-        gUser = ""
-        dbMaster.Close()
-        Dim Screen As New LoginForm
-        Screen.Show()
-        Screen.txtPass.Text = Password
-        Screen.OK.PerformClick()
-        Return DorreTra.My.MyProject.Forms.MainScreen
-    End Function
-
     ''' <summary>Logs in as MASTER and opens Users from the menu.</summary>
     Private Shared Function OpenUsers() As frmCreateUsers
-        Login("MASTERPWD").UsersToolStripMenuItem.PerformClick()
+        Login("MASTERPWD")
+        DorreTra.My.MyProject.Forms.MainScreen.UsersToolStripMenuItem.PerformClick()
         Return DorreTra.My.MyProject.Forms.frmCreateUsers
     End Function
-
-    ''' <summary>Raises a protected On... event method of a control, as a key, click or focus change would.</summary>
-    Private Shared Sub Raise(ByVal Target As Control, ByVal Name As String, ByVal Args As EventArgs)
-        GetType(Control).GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {Args})
-    End Sub
 
     Private Shared Function Valid(ByVal Box As Control) As Boolean
         Dim Leaving As New ComponentModel.CancelEventArgs
@@ -126,7 +112,8 @@ Public Class UserTests
 
     ''' <summary>Logs in as the user and opens Users from the menu; whether it opened.</summary>
     Private Shared Function UsersOpens(ByVal Password As String) As Boolean
-        Dim Main As MainScreen = Login(Password)
+        Login(Password)
+        Dim Main As MainScreen = DorreTra.My.MyProject.Forms.MainScreen
         Main.UsersToolStripMenuItem.PerformClick()
         UsersOpens = Main.MdiChildren.Length = 1
         Finish()

@@ -23,11 +23,6 @@ Public Class VehicleTypeTests
         Main.Close()
     End Sub
 
-    ''' <summary>Raises a control's own event (Validating when leaving a box, KeyDown for a key), as a user would.</summary>
-    Private Shared Sub Raise(ByVal Box As Control, ByVal Method As String, ByVal Args As EventArgs)
-        GetType(Control).GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Box, {Args})
-    End Sub
-
     Private Shared Sub Seed()
         Db.Value("insert into vehicletype (name,status,mon,tue,wed,thu,fri,sat,sun,trimname,sequenceno) values " &
                  "('CAR','A',20,20,20,20,20,20,20,'CAR',2), ('BIKE','A',10,10,10,10,10,10,10,'BIKE',1)")
