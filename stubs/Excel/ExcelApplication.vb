@@ -131,9 +131,10 @@ Namespace Excel
 
         Friend Function Csv() As String
             Dim Text As New Text.StringBuilder
+            Dim LastColumn As Integer = Values.Keys.Max(Function(p) p.X)
             For Row As Integer = 1 To Values.Keys.Max(Function(p) p.Y)
                 Dim Fields As New List(Of String)
-                For Column As Integer = 1 To Values.Keys.Max(Function(p) p.X)
+                For Column As Integer = 1 To LastColumn
                     Dim Field As String = If(Values.ContainsKey(New Point(Column, Row)), Shown(New Point(Column, Row)), "")
                     If Field.IndexOfAny({","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then Field = """" & Field.Replace("""", """""") & """"
                     Fields.Add(Field)

@@ -42,21 +42,24 @@ static int *window(int hwnd)
     return (i >= 0 && i < MAX_WINDOWS && windows[i]) ? &windows[i] : NULL;
 }
 
-/* Calls CapFrame.Frame.Copy() in the assembly beside this library. */
+/* Calls CapFrame.Frame.Copy() in the assembly beside this library (looked up on the first copy). */
 static int copy_frame(void)
 {
-    Dl_info info;
-    char path[4096], *name;
+    static MonoMethod *m;
     MonoObject *exc = NULL;
-    if (!dladdr((void *)copy_frame, &info)) return 0;
-    snprintf(path, sizeof path, "%s", info.dli_fname);
-    name = strrchr(path, '/') ? strrchr(path, '/') + 1 : path;
-    snprintf(name, sizeof path - (name - path), "CapFrame.dll");
-    MonoAssembly *asm_ = mono_domain_assembly_open(mono_domain_get(), path);
-    if (!asm_) return 0;
-    MonoClass *cls = mono_class_from_name(mono_assembly_get_image(asm_), "CapFrame", "Frame");
-    MonoMethod *m = cls ? mono_class_get_method_from_name(cls, "Copy", 0) : NULL;
-    if (!m) return 0;
+    if (!m) {
+        Dl_info info;
+        char path[4096], *name;
+        if (!dladdr((void *)copy_frame, &info)) return 0;
+        snprintf(path, sizeof path, "%s", info.dli_fname);
+        name = strrchr(path, '/') ? strrchr(path, '/') + 1 : path;
+        snprintf(name, sizeof path - (name - path), "CapFrame.dll");
+        MonoAssembly *asm_ = mono_domain_assembly_open(mono_domain_get(), path);
+        if (!asm_) return 0;
+        MonoClass *cls = mono_class_from_name(mono_assembly_get_image(asm_), "CapFrame", "Frame");
+        m = cls ? mono_class_get_method_from_name(cls, "Copy", 0) : NULL;
+        if (!m) return 0;
+    }
     mono_runtime_invoke(m, NULL, NULL, &exc);
     return exc == NULL;
 }
