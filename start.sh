@@ -1,16 +1,8 @@
 #!/bin/bash
-# Starts the program: builds it when needed, starts the database stand-in and, without a display,
-# Xvfb on :99; runs from the folder it is started in, outside the program's own.
+# Starts the program: builds it when needed, sets up the host (stubs/host.sh) and runs it from the
+# folder it is started in, outside the program's own.
 set -e
 HERE=$(cd "$(dirname "$0")" && pwd)
-EXE=$HERE/001_DorreTra/src/bin/Debug/net48/DorreTra.exe
 dotnet build -v q "$HERE/001_DorreTra/src/DorreTra.vbproj" >/dev/null
-bash "$HERE/stubs/sqlserver/start.sh"
-if [ -z "$DISPLAY" ]; then
-  export DISPLAY=:99
-  xdpyinfo -display $DISPLAY >/dev/null 2>&1 || { Xvfb $DISPLAY -screen 0 1280x1024x24 >/dev/null 2>&1 & sleep 2; }
-fi
-export LANG=C MONO_IOMAP=all MONO_REGISTRY_PATH=/tmp/dorretra-registry
-# Mono's registry gets the Windows user-profile key in which the login screen sets the short date.
-mkdir -p "$MONO_REGISTRY_PATH/Users/s-1-5-21-1000000000-1000000000-1000000000-1001/control panel/international"
-exec mono "$EXE"
+. "$HERE/stubs/host.sh"
+exec mono "$HERE/001_DorreTra/src/bin/Debug/net48/DorreTra.exe"
