@@ -6,6 +6,7 @@ Public Class frmChangeUser
     Private mReader As SqlDataReader
     Private mMyPassWord As String
     Private Sub CmdChangeUser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdChangeUser.Click
+        Dim lSignedIn As String = gUser
         gUser = ""
         Dim lMyPassWord As String = Trim(txtPass.Text)
         If db.State = ConnectionState.Open Then db.Close()
@@ -28,6 +29,7 @@ Public Class frmChangeUser
             Me.Dispose()
             Me.Close()
         Else
+            gUser = lSignedIn
             MsgBox("Invalid Password", MsgBoxStyle.Critical)
             db.Close()
             dbMaster.Close()

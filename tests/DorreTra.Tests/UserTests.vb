@@ -206,6 +206,10 @@ Public Class UserTests
                    Change.txtPass.Text = "NOSUCH"
                    Change.CmdChangeUser.PerformClick()
                    Assert.Equal({"Invalid Password"}, Ui.Said)
+                   ' A wrong password keeps MASTER signed in: the menu still opens a screen for MASTER.
+                   Main.VehicleTypeToolStripMenuItem.PerformClick()
+                   Assert.Equal({"Invalid Password"}, Ui.Said)
+                   Assert.Contains(DorreTra.My.MyProject.Forms.VehicleType, Main.MdiChildren)
                    Change.txtPass.Text = "CLERKPWD"
                    Change.CmdChangeUser.PerformClick()
                    Assert.Equal({"CLERK", "N"}, {gUser, gMasterRights})
