@@ -20,6 +20,7 @@ Public Class ExampleForm
         b.AllowMinus = True : b.AllowDecimalSeparator = True : b.CheckValidation = BraleNor.BraleNor._CheckValidation.NumberValidation
         b = AddBox("Date, dot separator, AutoSkip") : b.CheckKey = BraleNor.BraleNor._CheckKey.DateNumeric
         b.DateSeparator = BraleNor.BraleNor._DateSeparator.Dot : b.CheckValidation = BraleNor.BraleNor._CheckValidation.DateValidation
+        b.AutoSkip = True
         b = AddBox("Custom characters ABC") : b.CheckKey = BraleNor.BraleNor._CheckKey.CustomCharacterString
         b.CustomCharacterString = "ABC" : b.CheckValidation = BraleNor.BraleNor._CheckValidation.CustomCharacterStringValidation
         b = AddBox("Format 00000 on leaving") : b.CheckKey = BraleNor.BraleNor._CheckKey.Numeric
