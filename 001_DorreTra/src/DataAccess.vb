@@ -31,8 +31,8 @@ Public Class DataAccess
         If db.State = 0 Then Connect()
 
         Dim LCMD As New SqlCommand(LstrSQL, db)
-        ' The first column of the first row must convert to Date.
-        Return IIf(IsDBNull(LCMD.ExecuteScalar), 0, LCMD.ExecuteScalar)
+        ' The first column of the first row must convert to Date; DBNull gives the empty date.
+        Return IIf(IsDBNull(LCMD.ExecuteScalar), Nothing, LCMD.ExecuteScalar)
     End Function
 
     Public Function GetRecordsScalar(ByVal LstrSQL As String, ByRef LTran As SqlTransaction) As Long

@@ -132,7 +132,7 @@ Agn:
     Function CharCheck(ByVal LStrValue As String, Optional ByVal LVal As String = "YN") As Char
         LStrValue = UCase(LStrValue)
         ' LVal is used as a Like character class, so any one of its characters is accepted.
-        If Not (LStrValue Like "[" & LVal & "]" Or LStrValue = Keys.Back.ToString Or LStrValue = Keys.Enter.ToString) Then LStrValue = ""
+        If Not (LStrValue Like "[" & LVal & "]" Or LStrValue = Chr(Keys.Back) Or LStrValue = Chr(Keys.Enter)) Then LStrValue = ""
 
         Return CChar(LStrValue)
     End Function

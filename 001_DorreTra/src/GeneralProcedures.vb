@@ -281,7 +281,7 @@ Module GeneralProcedures
             LVal2 = Chr(((Asc(Mid$(LRights, 2, 1))) - Asc(Mid$(lKey, 2, 1)) - Val(Mid$(LsecurityLock, 2, 1))))
             LVal3 = Chr(((Asc(Mid$(LRights, 3, 1))) - Asc(Mid$(lKey, 3, 1)) - Val(Mid$(LsecurityLock, 3, 1))))
 
-            If LVal1 <> LVal2 Or LVal1 <> LVal3 Then
+            If LVal1 = "" Or LVal1 <> LVal2 Or LVal1 <> LVal3 Then
                 EncryptSecurityLevel = "N"
                 Err.Raise(5)
             Else
@@ -313,7 +313,7 @@ Err_Handler:
         mKey = Left(gCompName & "ESPLESPLES", 10)
         For mCounter = 1 To mLen
             mVal1 = Mid$(lPass, mCounter, 1)
-            mVal2 = Mid$(mKey, mCounter, 1)
+            mVal2 = Mid$(mKey, (mCounter - 1) Mod Len(mKey) + 1, 1)
             If mVal2 = "°" Then mVal2 = "0"
             If Ltype = "E" Then
                 EncryptPassword = EncryptPassword & Chr(Asc(mVal1) + Asc(mVal2) + mCounter)

@@ -21,6 +21,7 @@ Public Class LoginForm
 
         If Grid.Item(0, Grid.CurrentRow.Index).Value = "" Then Exit Sub
         gCompName = Grid.Item(0, Grid.CurrentRow.Index).Value.ToString
+        gDBaseName = Grid.Item(1, Grid.CurrentRow.Index).Value.ToString
         If db.State = ConnectionState.Open Then db.Close()
         Connect()
         ConnectMaster()
@@ -141,6 +142,7 @@ Public Class LoginForm
     End Sub
 
     Private Sub LoginForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Randomize()
         mMyPassWord = Mid(Year(Now) + Month(Now) + DateAndTime.Day(Now) * Rnd() + 2479.82 * DateAndTime.Day(Now), 1, 11)
         If Val(Mid(mMyPassWord, 11, 1)) > 5 Then mMyPassWord = Mid(mMyPassWord, 1, 9) & Val(Mid(mMyPassWord, 10, 1)) + 1
         Dim mReturn As Boolean
@@ -182,7 +184,7 @@ Public Class LoginForm
             gTransactionType = UCase(GetSetting("ESPL", "SETTING", "TRNTYPE", ""))
             Dim sverr As Boolean = ChangeSysDateFormat()
             If sverr = False Then
-                MsgBox("Could not Change Date Format " & vbLf & " Please Contact your system Administrator to change date format to 'dd/MM/yyyy'")
+                MsgBox("Could not Change Date Format " & vbLf & " Please Contact your system Administrator to change date format to 'MM/dd/yyyy'")
                 Exit Sub
             End If
         End If
@@ -214,6 +216,7 @@ TryAgain:
             mResult = Connect()
             If mResult = True Then
                 GetCompanies = True
+                f.Close()
                 Exit Function
             End If
             mReader = gClsDA.GetRecords("Select compName1 from Control")
@@ -235,6 +238,7 @@ L1:
             End
         Else
             MsgBox(Err.Number & vbNewLine & Err.Description, MsgBoxStyle.Information)
+            If f IsNot Nothing Then f.Close()
         End If
     End Function
     Private Sub InitGrid()
@@ -250,7 +254,7 @@ L1:
     Private Sub Grid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Grid.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
-                gDBaseName = Grid.CurrentRow.Cells(1).Value.ToString
+                gDBaseName = Convert.ToString(Grid.CurrentRow.Cells(1).Value)
                 txtPass.Focus()
                 e.Handled = True
         End Select
@@ -296,6 +300,7 @@ L1:
             ChangeSysDateFormat = False
         Else
             mReadKey.SetValue("sShortDate", "MM/dd/yyyy")
+            mReadKey.Close()
             ChangeSysDateFormat = True
         End If
     End Function

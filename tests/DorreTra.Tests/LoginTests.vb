@@ -41,6 +41,59 @@ Public Class LoginTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub OkSignsIntoTheDatabaseOfTheCompanyPicked()
+        Dim File As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ServerName.txt")
+        Dim Server() As String = IO.File.ReadAllLines(File)
+        Dim HostPort() As String = Server(0).Split(","c)
+        ' A second company, listed last: a database with only its control row.
+        Db.Value("create database other")
+        Db.Shell("psql", "-h " & HostPort(0) & " -p " & HostPort(1) & " -d other -c ""create table control (compname1 text); insert into control values ('OTHER LTD')""")
+        IO.File.WriteAllLines(File, {Server(0), Server(1), "other"})
+        Try
+            Ui.Run(Sub()
+                       ' The first company's row is the current one, as when picked with the mouse.
+                       Login("MASTERPWD")
+                       Assert.Equal({"parking", "CITY PARKING LTD"}, {gDBaseName, gCompName})
+                       DorreTra.My.MyProject.Forms.MainScreen.ExitToolStripMenuItem.PerformClick()
+                   End Sub)
+        Finally
+            IO.File.WriteAllLines(File, Server)
+            Db.Value("drop database other with (force)")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EnterOnAnEmptyCompanyRowGoesToThePassword()
+        Ui.Run(Sub()
+                   Using Screen As New LoginForm
+                       Screen.Show()
+                       Screen.Grid.CurrentCell = Screen.Grid.Item(0, 1)
+                       Raise(Screen.Grid, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                       Assert.Same(Screen.txtPass, Screen.ActiveControl)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WithoutTheDateFormatKeyTheLoginAsksForTheMonthFirstFormat()
+        ' A registry whose user profile lacks the key for the date format.
+        Dim NoProfile As String = IO.Path.Combine(IO.Path.GetTempPath, "dorretra-no-profile")
+        IO.Directory.CreateDirectory(IO.Path.Combine(NoProfile, "Users", "s-1-5-21-1000000000-1000000000-1000000000-1001"))
+        Dim Printed As String = Db.Shell("env", "MONO_REGISTRY_PATH=" & NoProfile & " mono DorreTra.Tests.exe NOSUCH", AppDomain.CurrentDomain.BaseDirectory)
+        Assert.Contains("change date format to 'MM/dd/yyyy'", Printed)
+    End Sub
+
+    <Fact>
+    Public Sub CharCheckLetsBackspaceAndEnterThrough()
+        Assert.Equal({ChrW(8), ChrW(13)}, {CharCheck(vbBack), CharCheck(vbCr)})
+    End Sub
+
+    <Fact>
+    Public Sub ADateQueryWithoutAValueGivesTheEmptyDate()
+        Ui.Run(Sub() Assert.Equal(New Date, gClsDA.GetRecordsScalar1("select max(entrydate) from trn")))
+    End Sub
+
     ''' <summary>Starts the login screen in a process of its own (the Driver), since these passwords end the program.</summary>
     Private Shared Function Maintenance(ByVal ParamArray Arguments() As String) As String
         Dim Folder As String = AppDomain.CurrentDomain.BaseDirectory

@@ -197,6 +197,26 @@ Public Class UserTests
     End Sub
 
     <Fact>
+    Public Sub AnEmptyStoredLevelDeniesTheScreen()
+        Ui.Run(Sub()
+                   AddUser(OpenUsers(), "CLERK", "CLERKPWD", "Y")
+                   Finish()
+                   Db.Value("update securitylevel set status = '' where username = 'CLERK' and code = 6")
+                   Assert.False(UsersOpens("CLERKPWD"))
+                   Assert.Equal("Access Denied", Ui.Said.Last)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AUserWithAPasswordOfMoreThanTenLettersSignsIn()
+        Ui.Run(Sub()
+                   AddUser(OpenUsers(), "CLERK", "CLERKPASSWORD", "Y")
+                   Finish()
+                   Assert.True(UsersOpens("CLERKPASSWORD"))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ChangeUserSwitchesByPasswordAndRefusesAWrongOne()
         Ui.Run(Sub()
                    AddUser(OpenUsers(), "CLERK", "CLERKPWD", "N")
