@@ -33,6 +33,8 @@ GenVNoError:
         Dim LErr As Integer
         LErr = Err.Number
         MsgBox(Err.Number & " " & Err.Description & " From GenVno")
+        If LReader IsNot Nothing Then LReader.Close()
+        GenVno = 0
         Exit Function
 
     End Function
@@ -77,12 +79,16 @@ GenVNoError:
         QueryStr = QueryStr & LCondStr
         If LFromLedger = False Then QueryStr = QueryStr & " and Cash = 'N'"
         If LRootCode Like "[1,2]" = True Then
-            QueryStr = QueryStr & " and vdt < '" & LDate & "'"
+            QueryStr = QueryStr & " and vdt < @Date"
         Else
-            QueryStr = QueryStr & " and vdt < '" & LDate & "' and vdt > '" & LDate2 & "'"
+            QueryStr = QueryStr & " and vdt < @Date and vdt > @Date2"
         End If
 
-        LReader = gClsDA.GetRecords(QueryStr)
+        If db.State = ConnectionState.Closed Then Connect()
+        Dim LCmd As New SqlCommand(QueryStr, db)
+        LCmd.Parameters.Add(New SqlParameter("@Date", SqlDbType.DateTime)).Value = LDate
+        LCmd.Parameters.Add(New SqlParameter("@Date2", SqlDbType.DateTime)).Value = LDate2
+        LReader = LCmd.ExecuteReader
         While LReader.Read()
             LAbop = LAbop + IIf(IsDBNull(LReader(0)), 0, LReader(0))
         End While
@@ -124,8 +130,11 @@ GenVNoError:
         gClsDA.InsertUpdateDeleteRecord(QueryStr)
         db.Close()
 
-        QueryStr = "update control set LastBackup = '" & Now & "'"
-        gClsDA.InsertUpdateDeleteRecord(QueryStr)
+        QueryStr = "update control set LastBackup = @Now"
+        If db.State = ConnectionState.Closed Then Connect()
+        Dim LCmd As New SqlCommand(QueryStr, db)
+        LCmd.Parameters.Add(New SqlParameter("@Now", SqlDbType.DateTime)).Value = Now
+        LCmd.ExecuteNonQuery()
         db.Close()
 
 
@@ -140,8 +149,11 @@ GenVNoError:
 
         Else
             ' Check if present date is a Holiday
-            QueryStr = "select * from holidays where convert(varchar(10),hdt,101) = '" & LVdt.ToShortDateString & "'"
-            LReader = gClsDA.GetRecords(QueryStr)
+            QueryStr = "select * from holidays where convert(varchar(10),hdt,101) = convert(varchar(10),@Vdt,101)"
+            If db.State = ConnectionState.Closed Then Connect()
+            Dim LCmd As New SqlCommand(QueryStr, db)
+            LCmd.Parameters.Add(New SqlParameter("@Vdt", SqlDbType.DateTime)).Value = LVdt
+            LReader = LCmd.ExecuteReader
             If LReader.Read() Then
                 MsgBox("Current date is marked as Holiday", MsgBoxStyle.Information)
                 DateLock = True
@@ -283,8 +295,8 @@ GenVNoError:
                         .InsertUpdateDeleteRecord("delete from AcmContact")
                         .InsertUpdateDeleteRecord("delete from AcmServices")
                         .InsertUpdateDeleteRecord("delete from Acm where code > 0")
-                        .InsertUpdateDeleteRecord("delete from Area > 0")
-                        .InsertUpdateDeleteRecord("delete from City > 1")
+                        .InsertUpdateDeleteRecord("delete from Area where code > 0")
+                        .InsertUpdateDeleteRecord("delete from City where code > 1")
                         .InsertUpdateDeleteRecord("delete from Dealer")
                         .InsertUpdateDeleteRecord("delete from SMan")
                         .InsertUpdateDeleteRecord("delete from Type")
@@ -341,7 +353,7 @@ EmptyDatabaseErr:
         db.Close()
 
         If LPerPWD <> "" Then
-            QueryStr = "update users set Username = '" & LPerPWD & "',PWD = '" & LMasterPWD & "',DRights = '" & LMasterDRight & "',MRights = '" & LMasterMRight & "' where PWD = '" & LOldPWD & "'"
+            QueryStr = "update users set Username = '" & LPerPWD & "',PWD = '" & LMasterPWD & "',DRights = '" & LMasterDRight & "',MRights = '" & LMasterMRight & "' where Username = '" & LMaster & "'"
             LErr = gClsDA.InsertUpdateDeleteRecord(QueryStr)
             If LErr = False Then MsgBox("Cannot reset password", MsgBoxStyle.Information)
             db.Close()
@@ -435,9 +447,12 @@ CompactDatabaseErr:
 
         ShowHideMessage(True, "R")
 
-        QueryStr = "Select Slcd,Acno,BillAmt,TaxRetInv from Sale1 where vtype = '" & LVtype & "' and vdt = '" & LVdt & "' and vno = " & LVno
+        QueryStr = "Select Slcd,Acno,BillAmt,TaxRetInv from Sale1 where vtype = '" & LVtype & "' and vdt = @Vdt and vno = " & LVno
 
-        LReader = gClsDA.GetRecords(QueryStr)
+        If db.State = ConnectionState.Closed Then Connect()
+        Dim LCmd As New SqlCommand(QueryStr, db)
+        LCmd.Parameters.Add(New SqlParameter("@Vdt", SqlDbType.DateTime)).Value = LVdt
+        LReader = LCmd.ExecuteReader
         While LReader.Read()
             LAcno = LReader.Item("Acno")
             Lslcd = LReader.Item("Slcd").ToString()
@@ -497,7 +512,7 @@ CompactDatabaseErr:
             LReader = gClsDA.GetRecords(QueryStr)
             While LReader.Read
                 LMobile = LReader.Item("telephone").ToString
-                If LReader.Item("telephone1") <> "" Then LMobile = LMobile & ", " & LReader.Item("telephone1").ToString
+                If LReader.Item("telephone1").ToString <> "" Then LMobile = LMobile & ", " & LReader.Item("telephone1").ToString
             End While
             LReader.Close()
             db.Close()
@@ -564,14 +579,14 @@ CompactDatabaseErr:
 
         If ToPDF = True Then
 
-            LPath = "C:\EsTemp\InvoicePDF\" & LName & "_" & LVno & ".pdf"
+            LPath = "C:\EsTemp\InvoicePDF\" & System.Text.RegularExpressions.Regex.Replace(LName, "[\\/:*?""<>|\x00-\x1F]", "_") & "_" & LVno & ".pdf"
             If My.Computer.FileSystem.DirectoryExists("C:\EsTemp") = False Then My.Computer.FileSystem.CreateDirectory("C:\EsTemp")
             If My.Computer.FileSystem.DirectoryExists("C:\EsTemp\InvoicePDF") = False Then My.Computer.FileSystem.CreateDirectory("C:\EsTemp\InvoicePDF")
 
             If My.Computer.FileSystem.FileExists(LPath) = True Then My.Computer.FileSystem.DeleteFile(LPath, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
 
 
-            gRpt.ExportToDisk(ExportFormatType.PortableDocFormat, "C:\EsTemp\InvoicePDF\" & LName & "_" & LVno & ".pdf")
+            gRpt.ExportToDisk(ExportFormatType.PortableDocFormat, LPath)
 
             ' ** Code to Extract Email
 
@@ -636,15 +651,13 @@ CompactDatabaseErr:
             smtp.Credentials = New System.Net.NetworkCredential("mailer@mail.example", "<SmtpPassword>")
             smtp.Send(mo)
 
-            mo.Attachments.Clear()
-
             If attachments IsNot Nothing Then
-                For Each att As String In attachments
-                    Dim attachmentDisp As System.Net.Mail.Attachment
-                    attachmentDisp = New System.Net.Mail.Attachment(att, "application/octet-stream")
-                    mo.Attachments.Remove(attachmentDisp)
+                For Each attachmentDisp As System.Net.Mail.Attachment In mo.Attachments
+                    attachmentDisp.Dispose()
                 Next
             End If
+
+            mo.Dispose()
 
             If My.Computer.FileSystem.FileExists(lPath) = True Then My.Computer.FileSystem.DeleteFile(lPath, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
 
@@ -658,7 +671,7 @@ CompactDatabaseErr:
 
     Function ValidateEmailAddress(ByVal emailAddress As String) As Boolean
         Try
-            Dim expression = "\w+@[a-zA-Z_]+?\.[a-zA-Z]{2,3}"
+            Dim expression = "\w+@[\w.-]+?\.[a-zA-Z]{2,3}"
             If System.Text.RegularExpressions.Regex.IsMatch(emailAddress, expression) Then
                 Return True
             Else
@@ -676,9 +689,12 @@ CompactDatabaseErr:
         ShowHideMessage(True, "R")
 
         If LAmt = 0 Then
-            QueryStr = "Select Amt from Trn where vtype = '" & LVtype & "' and vdt = '" & LVdt & "' and vno = " & LVno
+            QueryStr = "Select Amt from Trn where vtype = '" & LVtype & "' and vdt = @Vdt and vno = " & LVno
 
-            LReader = gClsDA.GetRecords(QueryStr)
+            If db.State = ConnectionState.Closed Then Connect()
+            Dim LCmd As New SqlCommand(QueryStr, db)
+            LCmd.Parameters.Add(New SqlParameter("@Vdt", SqlDbType.DateTime)).Value = LVdt
+            LReader = LCmd.ExecuteReader
             While LReader.Read()
                 LAmt = LReader.Item("Amt")
             End While
@@ -714,9 +730,12 @@ CompactDatabaseErr:
         Dim LAmt As Double
 
         Dim LReader As SqlDataReader, QueryStr As String
-        QueryStr = "Select Amt from Trn where vtype = '" & LVtype & "' and vdt = '" & LVdt & "' and vno = " & LVno
+        QueryStr = "Select Amt from Trn where vtype = '" & LVtype & "' and vdt = @Vdt and vno = " & LVno
 
-        LReader = gClsDA.GetRecords(QueryStr)
+        If db.State = ConnectionState.Closed Then Connect()
+        Dim LCmd As New SqlCommand(QueryStr, db)
+        LCmd.Parameters.Add(New SqlParameter("@Vdt", SqlDbType.DateTime)).Value = LVdt
+        LReader = LCmd.ExecuteReader
         While LReader.Read()
             LAmt = LReader.Item("Amt")
         End While
