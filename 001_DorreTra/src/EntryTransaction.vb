@@ -195,8 +195,9 @@ Public Class EntryTransaction
                     bmap = CType(ObjData.GetData(GetType(System.Drawing.Bitmap)), Image)
                     picCapture.Image = bmap
                 Else
-                    ' With no bitmap on the clipboard, whatever picCapture already shows is saved.
-                    bmap = picCapture.Image
+                    ' With no bitmap on the clipboard no image is saved; what picCapture shows may
+                    ' be another ticket's, looked up by its number.
+                    bmap = Nothing
                 End If
             End If
 
@@ -209,17 +210,33 @@ Public Class EntryTransaction
             If mMode = "A" Then
                 ' Quotes are doubled so the vehicle number stays inside its string literal.
                 mStrSQL = "Insert into Trn (TrnId,Trntype,entrydate,vehicletype,vehicleno,amount) values (" & _
-                          Val(txtInvno.Text) & ",'VT','" & Date.Now & "'," & _
+                          Val(txtInvno.Text) & ",'VT',@EntryDate," & _
                           Val(Grid.CurrentRow.Cells(10).Value) & ", '" & Replace(Trim(txtVehicleno.Text), "'", "''") & "'," & _
                           Val(txtAmt.Text) & ")"
             ElseIf mMode = "M" Then
-                mStrSQL = "Update Trn set EntryDate = '" & Date.Now & "',vehicleno = '" & Replace(Trim(txtVehicleno.Text), "'", "''") & "', " & _
+                mStrSQL = "Update Trn set EntryDate = @EntryDate,vehicleno = '" & Replace(Trim(txtVehicleno.Text), "'", "''") & "', " & _
                           "vehicletype = " & Val(Grid.CurrentRow.Cells(10).Value) & ",amount = " & Val(txtAmt.Text) & _
                           "  where TrnId = " & Val(txtInvno.Text) & ""
             End If
 
-            If Not gClsDA.InsertUpdateDeleteRecord(mStrSQL, mSQLTran, 0) Then
+            ' The date goes as a parameter, so the server reads it whatever the culture's date order.
+            Dim lCmd As New SqlCommand(mStrSQL, db, mSQLTran)
+            lCmd.Parameters.Add(New SqlParameter("@EntryDate", SqlDbType.DateTime)).Value = Date.Now
+            Dim lSaved As Boolean
+            Try
+                lSaved = lCmd.ExecuteNonQuery() > 0
+            Catch ex As Exception
+                ' For example a number that another station saved first.
+            End Try
+            If Not lSaved Then
+                ' Nothing is committed, no image or slip follows, and the entry stays on screen.
                 MsgBox("Cannot " & IIf(Mode = "M", "update", "insert") & " record", MsgBoxStyle.Information)
+                mSQLTran.Rollback()
+                mSQLTran = Nothing
+                db.Close()
+                cmdSave.Enabled = True
+                cmdCaptureImage.Enabled = True
+                Exit Sub
             End If
             mSQLTran.Commit()
             mSQLTran = Nothing
@@ -252,9 +269,9 @@ Public Class EntryTransaction
         ' The button text is the state. "&Capture Image" means the preview is live and "&Cancel"
         ' means a still is shown. The comparisons must match the text exactly, ampersand included.
         If cmdCaptureImage.Text = "&Capture Image" Then
-            Dim ObjData As IDataObject = Clipboard.GetDataObject()
             'Call copy command
             WebCam.SendMessage(WebCam.hHwnd, WebCam.WM_CAP_EDIT_COPY, 0, 0)
+            Dim ObjData As IDataObject = Clipboard.GetDataObject()
             ' The preview window is destroyed so that picCapture shows the captured still.
             ClosePreviewWindow()
             If ObjData.GetDataPresent(GetType(System.Drawing.Bitmap)) Then
@@ -263,6 +280,8 @@ Public Class EntryTransaction
             End If
             cmdCaptureImage.Text = "&Cancel"
         ElseIf cmdCaptureImage.Text = "&Cancel" Then
+            ' The still is dropped, so Save grabs a fresh frame.
+            picCapture.Image = Nothing
             OpenPreviewWindow()
             cmdCaptureImage.Text = "&Capture Image"
         End If
@@ -276,7 +295,7 @@ Public Class EntryTransaction
         Dim sqlUpdate As String
         sqlUpdate = "Update trn set EntryImage =  @Picture where TrnID =  " & Val(txtInvno.Text) & ""
         Dim sqlCmd As SqlCommand = New SqlCommand(sqlUpdate, db)
-        sqlCmd.Parameters.Add(New SqlParameter("@Picture", SqlDbType.Binary)).Value = objMStream.GetBuffer()
+        sqlCmd.Parameters.Add(New SqlParameter("@Picture", SqlDbType.Binary)).Value = objMStream.ToArray()
         sqlCmd.ExecuteNonQuery()
         db.Close()
     End Sub
@@ -376,7 +395,7 @@ Public Class EntryTransaction
         db.Close()
     End Function
     Private Sub txtInvno_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtInvno.GotFocus, txtVehicleno.GotFocus
-        SelText(sender, 0, Len(txtVehicleno.Text))
+        SelText(sender, 0, Len(sender.Text))
         ifocus = 0
     End Sub
     Private Sub txtInvno_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtInvno.KeyDown
@@ -389,20 +408,27 @@ Public Class EntryTransaction
     Private Sub PickBillDetails()
         Dim stream As New MemoryStream()
         Dim retFieldOrdinal As Integer = 0
-        Dim chunkSize As Integer = 1031072
-        Dim buffer As Byte() = New Byte(1301072) {}
+        Dim chunkSize As Integer
+        Dim buffer As Byte()
         Dim strSQL As String
         mBillFound = True
         ' EntryImage must stay first in this select list, because the image is read by ordinal 0.
         strSQL = "Select EntryImage,EntryDate,VehicleNo,Amount from Trn where TrnId = " & Val(txtInvno.Text) & " "
         lreader = gClsDA.GetRecords(strSQL)
         While lreader.Read
-            lreader.GetBytes(retFieldOrdinal, 0, buffer, 0, chunkSize)
-            stream.Write(buffer, 0, buffer.Length)
-            '--------------- Display The Current Image : 
-            ' convert the memory stream into the displayable image. 
-            picCapture.Image = Image.FromStream(stream)
-            picCapture.SizeMode = PictureBoxSizeMode.StretchImage
+            ' A ticket saved without a camera has no image.
+            If Not IsDBNull(lreader(retFieldOrdinal)) Then
+                ' With no buffer, GetBytes gives the image's length; the stream is read from its start.
+                chunkSize = lreader.GetBytes(retFieldOrdinal, 0, Nothing, 0, 0)
+                ReDim buffer(chunkSize - 1)
+                lreader.GetBytes(retFieldOrdinal, 0, buffer, 0, chunkSize)
+                stream.Write(buffer, 0, chunkSize)
+                stream.Position = 0
+                '--------------- Display The Current Image :
+                ' convert the memory stream into the displayable image.
+                picCapture.Image = Image.FromStream(stream)
+                picCapture.SizeMode = PictureBoxSizeMode.StretchImage
+            End If
             txtAmt.Text = lreader("amount")
             txtVehicleno.Text = lreader("Vehicleno").ToString
             lblEntrydate.Text = "Date :" & lreader("EntryDate").ToString

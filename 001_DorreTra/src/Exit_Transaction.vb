@@ -127,9 +127,6 @@ Private Sub txtInvno_GotFocus(ByVal sender As Object, ByVal e As System.EventArg
         Dim bytLob() As Byte
         Dim intPosition As Integer
         Dim bufferSize As Integer
-        ' Only the first bufferSize bytes of the entry image are read, starting at offset 0.
-        bufferSize = 1031072
-        ReDim bytLob(1301072)
         ' ExitDate comes from the server clock. Style 100 drops seconds, so durations are in whole
         ' minutes.
         mStrSQL = "Select T.EntryImage,T.Vehicleno,convert(varchar(30),T.EntryDate,100) as EntryDate,T.Amount,T.TrnId,V.name,V.Code as vCode,convert(varchar(30),getdate(),100) as ExitDate from Trn T inner join Vehicletype V on T.Vehicletype = V.Code where T.TrnId = " & Val(Trim(txtInvno.Text)) & " "
@@ -137,8 +134,12 @@ Private Sub txtInvno_GotFocus(ByVal sender As Object, ByVal e As System.EventArg
         lreader = gClsDA.GetRecords(mStrSQL)
         Do While lreader.Read
             If Not IsDBNull(lreader(0)) Then
+                ' With no buffer, GetBytes gives the image's length; the stream is read from its start.
+                bufferSize = lreader.GetBytes(intPosition, 0, Nothing, 0, 0)
+                ReDim bytLob(bufferSize - 1)
                 lreader.GetBytes(intPosition, 0, bytLob, 0, bufferSize)
-                ms.Write(bytLob, 0, bytLob.Length)
+                ms.Write(bytLob, 0, bufferSize)
+                ms.Position = 0
                 PicEntry.Image = System.Drawing.Bitmap.FromStream(ms)
                 PicEntry.SizeMode = PictureBoxSizeMode.StretchImage
             End If
@@ -262,7 +263,7 @@ Private Sub txtInvno_GotFocus(ByVal sender As Object, ByVal e As System.EventArg
         End If
         cmd = New SqlCommand(strsql, db)
         With cmd
-            If Not (bmap Is Nothing) Then .Parameters.Add(New SqlParameter("@Picture", SqlDbType.Binary)).Value = ms.GetBuffer
+            If Not (bmap Is Nothing) Then .Parameters.Add(New SqlParameter("@Picture", SqlDbType.Binary)).Value = ms.ToArray
             .Parameters.Add(New SqlParameter("@Date", SqlDbType.DateTime)).Value = lExitDT
             .Parameters.Add(New SqlParameter("@EH", SqlDbType.Int)).Value = Ei
             .Parameters.Add(New SqlParameter("@EM", SqlDbType.Int)).Value = Ej

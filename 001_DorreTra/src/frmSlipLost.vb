@@ -175,17 +175,22 @@ Public Class frmSlipLost
         Dim count As Integer
 
         offset = 0
-        count = 1031072
-        ReDim bytExitImage(1301072)
         mstr = "Select T.EntryImage,T.Vehicleno,T.EntryDate,T.Amount,T.TrnId,V.name from Trn T inner join Vehicletype V on T.Vehicletype = V.Code where T.TrnId = " & Val(Trim(txtInvno.Text)) & " "
         lreader = gClsDA.GetRecords(mstr)
         Do While lreader.Read
             ' The first argument of GetBytes is the column ordinal, so offset 0 reads EntryImage,
             ' the first selected column.
-            lreader.GetBytes(offset, 0, bytExitImage, 0, count)
-            mExitData.Write(bytExitImage, 0, bytExitImage.Length)
-            PicEntry.Image = Image.FromStream(mExitData)
-            PicEntry.SizeMode = PictureBoxSizeMode.StretchImage
+            ' A ticket saved without a camera has no image. With no buffer, GetBytes gives the
+            ' image's length; the stream is read from its start.
+            If Not IsDBNull(lreader(offset)) Then
+                count = lreader.GetBytes(offset, 0, Nothing, 0, 0)
+                ReDim bytExitImage(count - 1)
+                lreader.GetBytes(offset, 0, bytExitImage, 0, count)
+                mExitData.Write(bytExitImage, 0, count)
+                mExitData.Position = 0
+                PicEntry.Image = Image.FromStream(mExitData)
+                PicEntry.SizeMode = PictureBoxSizeMode.StretchImage
+            End If
             lblvehicleno.Text = lreader!Vehicleno.ToString
             lblEntrydate.Text = "Date :" & lreader!EntryDate.ToString
             lblamt.Text = CStr(lreader!amount)

@@ -78,6 +78,88 @@ Public Class GateTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub EntryWhoseNumberAnotherStationSavedFirstIsNotCommittedNorPrinted()
+        Ui.Run(Sub()
+                   Dim Screen As MainScreen = Menu()
+                   Screen.EntryTransactionToolStripMenuItem.PerformClick()
+                   Dim Entry As EntryTransaction = DorreTra.My.MyProject.Forms.EntryTransaction
+                   Db.Value("insert into trn (trnid, vehicleno) values (100001, 'OTHER')")
+                   Entry.txtVehicleno.Text = "KA01AB1234"
+                   Ui.Reply("Yes")
+                   Entry.cmdSave.PerformClick()
+                   Assert.Equal({"Want to Save ....", "Cannot insert record"}, Ui.Said)
+                   Assert.Equal("OTHER|t", Db.Value("select vehicleno, entryimage is null from trn"))
+                   Assert.True(Entry.cmdSave.Enabled)
+                   Screen.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EntryStoresTodayUnderADayFirstCulture()
+        Ui.Run(Sub()
+                   Dim Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+                   Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+                   Try
+                       Dim Screen As MainScreen = Menu()
+                       Screen.EntryTransactionToolStripMenuItem.PerformClick()
+                       DorreTra.My.MyProject.Forms.EntryTransaction.txtVehicleno.Text = "KA01AB1234"
+                       Ui.Reply("Yes")
+                       DorreTra.My.MyProject.Forms.EntryTransaction.cmdSave.PerformClick()
+                       Screen.Close()
+                   Finally
+                       Threading.Thread.CurrentThread.CurrentCulture = Culture
+                   End Try
+               End Sub)
+        Assert.Equal("t", Db.Value("select entrydate::date = current_date from trn"))
+    End Sub
+
+    ''' <summary>Advanced capture: the still shows the frame copied on the click; after Cancel, Save takes a new frame.</summary>
+    <Fact>
+    Public Sub EntryCaptureShowsTheFrameTakenThenAndSavesNoCancelledStill()
+        gAdvImageCap = "Y"
+        Ui.Run(Sub()
+                   Dim Screen As MainScreen = Menu()
+                   Screen.EntryTransactionToolStripMenuItem.PerformClick()
+                   Dim Entry As EntryTransaction = DorreTra.My.MyProject.Forms.EntryTransaction
+                   Clipboard.Clear()
+                   Entry.cmdCaptureImage.PerformClick()
+                   Dim Still As Image = Entry.picCapture.Image
+                   Assert.NotNull(Still)
+                   Entry.cmdCaptureImage.PerformClick()
+                   Ui.Reply("Yes")
+                   Entry.cmdSave.PerformClick()
+                   Using Jpeg As New IO.MemoryStream
+                       Still.Save(Jpeg, Imaging.ImageFormat.Jpeg)
+                       Assert.NotEqual(BitConverter.ToString(Jpeg.ToArray).Replace("-", "").ToLower, Db.Value("select encode(entryimage, 'hex') from trn"))
+                   End Using
+                   Screen.Close()
+               End Sub)
+    End Sub
+
+    ''' <summary>A ticket looked up by its number on the entry screen, with a picture over a megabyte or none.</summary>
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub EntryLooksUpATicketWithALargePictureOrNone(ByVal Pictured As Boolean)
+        Dim Large As String
+        Using Frame As New Bitmap(32, 24), Jpeg As New IO.MemoryStream
+            Frame.Save(Jpeg, Imaging.ImageFormat.Jpeg)
+            ' The JPEG's start marker, 17 comment segments of 64 KB, then the rest of the JPEG.
+            Large = "decode('ffd8' || repeat('fffeffff' || repeat('00', 65533), 17) || '" & BitConverter.ToString(Jpeg.ToArray, 2).Replace("-", "") & "', 'hex')"
+        End Using
+        Db.Value("insert into trn (trnid, vehicletype, vehicleno, amount, entryimage) values (100001, 1, 'KA01AB1234', 20, " & If(Pictured, Large, "null") & ")")
+        Ui.Run(Sub()
+                   Dim Screen As MainScreen = Menu()
+                   Screen.EntryTransactionToolStripMenuItem.PerformClick()
+                   Dim Entry As EntryTransaction = DorreTra.My.MyProject.Forms.EntryTransaction
+                   Entry.txtInvno.Text = "100001"
+                   Raise(Entry.txtInvno, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                   Assert.Equal({"KA01AB1234", Pictured.ToString}, {Entry.txtVehicleno.Text, (Entry.picCapture.Image IsNot Nothing).ToString})
+                   Screen.Close()
+               End Sub)
+    End Sub
+
     ''' <summary>A SCOOTER that came in the given minutes ago, looked up on the exit screen.</summary>
     Private Shared Function LookUp(ByVal Screen As MainScreen, ByVal MinutesAgo As Integer) As Exit_Transaction
         Db.Value("insert into trn (trnid, trntype, entrydate, vehicletype, vehicleno, amount, entryimage) values (100001, 'VT', " &

@@ -31,4 +31,18 @@ Public Class SlipLostTests
                End Sub)
         Assert.Equal("RAVI|12 PARK ST|98765|DL1|t|t", Db.Value("select concat_ws('|', ownername, owneraddress, ownermobile, ownerlicence, ownerimage is not null, exitimage is not null) from trn where trnid = 7 and exitdate is not null"))
     End Sub
+
+    <Fact>
+    Public Sub LookUpShowsATicketSavedWithoutAPicture()
+        Db.Value("insert into vehicletype (name) values ('CAR'); insert into trn (trnid, entrydate, vehicletype, vehicleno, amount) values (7, now(), 1, 'KA01AB1234', 20)")
+        Ui.Run(Sub()
+                   Dim Screen As frmSlipLost = DorreTra.My.MyProject.Forms.frmSlipLost
+                   Screen.Show()
+                   Screen.txtInvno.Text = "7"
+                   Raise(Screen.txtInvno, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                   Assert.Equal("KA01AB1234 CAR", Screen.lblvehicleno.Text & " " & Screen.lblvehicletype.Text)
+                   Assert.Null(Screen.PicEntry.Image)
+                   Screen.Close()
+               End Sub)
+    End Sub
 End Class
