@@ -20,7 +20,7 @@ Partial Public Class DayTransactionReport
 
 
     Private Sub DayTransactionReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim lDate As String
+        Dim lDate As Date
         With Grid
             .RowCount = 22
         End With
@@ -33,7 +33,7 @@ Partial Public Class DayTransactionReport
         lblDelAmt.Text = ""
         ' The time pickers default to 09:00 AM but start unticked, so no time filter applies until
         ' the user ticks them.
-        lDate = Format(Date.Now, "MM/dd/yyyy") & " " & "09:00 AM"
+        lDate = Date.Today.AddHours(9)
         DtpTF.Value = lDate
         DtpTF.Checked = False
         DtpTT.Value = lDate
@@ -50,6 +50,7 @@ Partial Public Class DayTransactionReport
         Dim Condi As String = ""
         Dim lPeakHrs As Long, lSortField As String
         Dim iRow As Integer
+        Dim lCmd As SqlCommand
         lblamt.Text = ""
         lblDelAmt.Text = ""
         lblrecords.Text = ""
@@ -90,12 +91,16 @@ Partial Public Class DayTransactionReport
         ' date, so they are always matched on entry time.
         If gParkingMode = 1 And chkpending.Checked = False Then
             mStrSQL = "Select T.TrnId,convert(varchar(30),T.EntryDate,100) as EntryDate,convert(varchar(30),T.ExitDate,100) as ExitDate,V.name,T.Vehicleno,T.amount," & _
-                      "T.VehicleType from Trn T left join Vehicletype V on T.Vehicletype = V.Code where T.ExitDate between '" & lDatefrom & "' and  '" & lDateto & "' " & Condi & " " & lSortField
+                      "T.VehicleType from Trn T left join Vehicletype V on T.Vehicletype = V.Code where T.ExitDate between @From and @To " & Condi & " " & lSortField
         Else
             mStrSQL = "Select T.TrnId,convert(varchar(30),T.EntryDate,100) as EntryDate,convert(varchar(30),T.ExitDate,100) as ExitDate,V.name,T.Vehicleno,T.amount," & _
-                      "T.VehicleType from Trn T left join Vehicletype V on T.Vehicletype = V.Code where T.EntryDate between '" & lDatefrom & "' and  '" & lDateto & "' " & Condi & " " & lSortField
+                      "T.VehicleType from Trn T left join Vehicletype V on T.Vehicletype = V.Code where T.EntryDate between @From and @To " & Condi & " " & lSortField
         End If
-        lreader = gClsDA.GetRecords(mStrSQL)
+        If db.State = ConnectionState.Closed Then Connect()
+        lCmd = New SqlCommand(mStrSQL, db)
+        lCmd.Parameters.Add(New SqlParameter("@From", SqlDbType.DateTime)).Value = lDatefrom
+        lCmd.Parameters.Add(New SqlParameter("@To", SqlDbType.DateTime)).Value = lDateto
+        lreader = lCmd.ExecuteReader
         iRow = 0
         Do While lreader.Read()
             Grid.Item(0, iRow).Value = lreader.Item("TrnId")

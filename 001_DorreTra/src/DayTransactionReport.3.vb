@@ -137,6 +137,7 @@ s:      Select Case Err.Number
                 Resume Next
         End Select
         MsgBox(Err.Description)
+        lreader.Close()
 
     End Sub
 

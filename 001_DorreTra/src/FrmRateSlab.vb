@@ -25,7 +25,8 @@ Public Class frmRateSlab
     Private Sub frmRateSlab_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         PickMstDetails()
         With GridDetails
-            .RowCount = 16
+            ' Sixteen rows at least; more slabs than that keep all their rows and the spare one.
+            If .RowCount < 16 Then .RowCount = 16
         End With
     End Sub
     Private Sub PickMstDetails()
@@ -64,6 +65,10 @@ Public Class frmRateSlab
                     MsgBox("Rate Can't be less than Previous Rate")
                     Exit Sub
                 End If
+            End If
+            ' As on loading, one empty row stays below the current one for the reads of the next row.
+            If GridDetails.RowCount = GridDetails.CurrentCell.RowIndex + 1 Then
+                GridDetails.RowCount = GridDetails.RowCount + 1
             End If
             ' All three branches store the entry as text with two decimals, so 12.5 becomes
             ' "12.50". A zero is stored only on the row whose To is 999.
@@ -151,8 +156,8 @@ Public Class frmRateSlab
                 If GridDetails.CurrentCell.ColumnIndex = 2 Then
                     GridDetails.CurrentCell = GridDetails(GridDetails.CurrentCell.ColumnIndex - 1, GridDetails.CurrentCell.RowIndex)
                     txtGridEntry.Text = GridDetails(1, GridDetails.CurrentRow.Index).Value
-                ElseIf GridDetails.CurrentCell.ColumnIndex = 1 Then
-                    ' Up from a To cell moves to the Rate cell of the row above.
+                ElseIf GridDetails.CurrentCell.ColumnIndex = 1 And GridDetails.CurrentCell.RowIndex > 0 Then
+                    ' Up from a To cell moves to the Rate cell of the row above; the first row has none.
                     GridDetails.CurrentCell = GridDetails(GridDetails.CurrentCell.ColumnIndex + 1, GridDetails.CurrentCell.RowIndex - 1)
                     txtGridEntry.Text = GridDetails(GridDetails.CurrentCell.ColumnIndex, GridDetails.CurrentRow.Index).Value
                 End If

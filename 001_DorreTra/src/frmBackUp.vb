@@ -9,6 +9,8 @@ Public Class frmBackUp
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Dim str As String, lsqlstring As String
         Dim lMyReader As SqlDataReader
+        Dim lCmd As SqlCommand
+        On Error GoTo BackUpErr
         Call ShowHideMessage(True, "D", "")
 
         lsqlstring = "select * from sysprocesses where dbid = db_id('" & gDBaseName & "') " & "and ltrim(cmd) = 'BACKUP DATABASE' and net_address not in " & "(select net_address from sysprocesses where spid = @@spid)"
@@ -33,8 +35,11 @@ Public Class frmBackUp
         gClsDA.InsertUpdateDeleteRecord(str, 0)
         db.Close()
 
-        str = "update control set LastBackup = '" & Now & "'"
-        gClsDA.InsertUpdateDeleteRecord(str, 0)
+        str = "update control set LastBackup = @Date"
+        If db.State = ConnectionState.Closed Then Connect()
+        lCmd = New SqlCommand(str, db)
+        lCmd.Parameters.Add(New SqlParameter("@Date", SqlDbType.DateTime)).Value = Now
+        lCmd.ExecuteNonQuery()
         db.Close()
 
         ' Copy files to CD Here
@@ -51,6 +56,12 @@ Public Class frmBackUp
         Call ShowHideMessage(False, "D", "")
         Me.Close()
         Me.Dispose()
+        Exit Sub
+
+BackUpErr:
+        MsgBox(Err.Description, , "Error In BackUp")
+        OK_Button.Enabled = True
+        Call ShowHideMessage(False, "D", "")
 
     End Sub
 
@@ -65,14 +76,14 @@ Public Class frmBackUp
 
     Private Sub frmBackUp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        lPath = "D:\" & "Backup " & My.Application.Info.AssemblyName.ToString & "\" & WeekdayName(Weekday(Now))
+        lPath = "D:\" & "Backup " & My.Application.Info.AssemblyName.ToString & "\" & WeekdayName(Weekday(Now), False, FirstDayOfWeek.Sunday)
         lblPath.Text = lPath
     End Sub
 
     Private Sub cmdOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOpen.Click
         If fileDB.ShowDialog() <> DialogResult.OK Then Exit Sub
         lblPath.Text = fileDB.SelectedPath
-        lPath = lblPath.Text & "\" & WeekdayName(Weekday(Now))
+        lPath = lblPath.Text & "\" & WeekdayName(Weekday(Now), False, FirstDayOfWeek.Sunday)
 
     End Sub
 

@@ -136,6 +136,44 @@ Public Class VehicleTypeTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub UpOnTheFirstSlabStaysThere()
+        Seed()
+        Ui.Run(Sub()
+                   Dim List As VehicleType = OpenList()
+                   List.cmdRateSlab.PerformClick()
+                   Dim Slab As frmRateSlab = DorreTra.My.MyProject.Forms.frmRateSlab
+                   Raise(Slab.txtGridEntry, "OnKeyDown", New KeyEventArgs(Keys.Up))
+                   Assert.Equal(0, Slab.GridDetails.CurrentCell.RowIndex)
+                   CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SeventeenSlabsAreEnteredAndSaved()
+        Seed()
+        Ui.Run(Sub()
+                   Dim List As VehicleType = OpenList()
+                   List.cmdRateSlab.PerformClick()
+                   EnterSlabs(DorreTra.My.MyProject.Forms.frmRateSlab, String.Join(" ", Enumerable.Range(1, 16).Select(Function(I) I & " " & I)) & " 999 17")
+                   Assert.Equal("17|16.00-999.00:17.00", Db.Value("select count(*)||'|'||max(hfrom||'-'||hto||':'||rate) filter (where rate = 17) from rateslab"))
+                   CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SeventeenStoredSlabsAreAllShown()
+        Seed()
+        Db.Value("insert into rateslab select code, g - 1, case when g = 17 then 999 else g end, g from vehicletype, generate_series(1, 17) g where name = 'BIKE'")
+        Ui.Run(Sub()
+                   Dim List As VehicleType = OpenList()
+                   List.cmdRateSlab.PerformClick()
+                   Dim Slab As frmRateSlab = DorreTra.My.MyProject.Forms.frmRateSlab
+                   Assert.Equal("16.00|999.00|17.00", String.Join("|", Slab.GridDetails.Rows(16).Cells.Cast(Of DataGridViewCell).Select(Function(Cell) Cell.Value.ToString)))
+                   CloseAll()
+               End Sub)
+    End Sub
+
     <Theory>
     <InlineData("0", "To Can't be less than From")>
     <InlineData("2 20 5 10", "Rate Can't be less than Previous Rate")>
