@@ -478,8 +478,8 @@ Partial Public Class BraleNor
     Private Sub BraleNor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' KeyDown runs before KeyPress. Flagging Back and Return here makes the next KeyPress skip
         ' the character checks, which would otherwise reject the backspace and carriage-return
-        ' characters.
-        If e.KeyCode = Keys.Back Or e.KeyCode = Keys.Return Then _BackEnter = True
+        ' characters. A Back that moves back has no KeyPress (see below), so it is not flagged.
+        If (e.KeyCode = Keys.Back And AdditionalBackKey <> _AdditionalBackKey.BackSpace) Or e.KeyCode = Keys.Return Then _BackEnter = True
         ' Only the BackSpace mapping suppresses the key, so moving back does not also delete a
         ' character; mapped arrow keys still move the caret. "+{TAB}" sends Shift+Tab and "{TAB}"
         ' sends Tab.
@@ -531,9 +531,9 @@ Partial Public Class BraleNor
 
     Private Sub BraleNor_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
         ' This runs on KeyUp, after the character is already in Text. Keys codes for letters and
-        ' top-row digits equal those ASCII characters, so arrows, Tab and Shift never cause a
-        ' skip.
-        If Len(Me.Text) = MaxLength And AutoSkip And ChrW(e.KeyCode) Like "[A-Za-z0-9]" Then SendKeys.Send("{Tab}")
+        ' top-row digits equal those uppercase ASCII characters, and number-pad digits are
+        ' NumPad0 to NumPad9, so arrows, Tab, Shift and function keys never cause a skip.
+        If Len(Me.Text) = MaxLength And AutoSkip And (ChrW(e.KeyCode) Like "[A-Z0-9]" Or (e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9)) Then SendKeys.Send("{Tab}")
     End Sub
 
 
@@ -595,10 +595,10 @@ Partial Public Class BraleNor
                     ' a regex match. For example, 42 with "00000" becomes "00042".
                     If Trim(RegularExpression) <> "" Then Me.Text = Strings.Format(Val(Me.Text), RegularExpression)
             End Select
-            ' This runs after the Select, so it replaces any pattern applied above. In a culture
-            ' with "." as decimal separator, "3.456" becomes "3.46" and "abc" becomes "0.00". It
-            ' also runs when validation has already failed.
-            If AllowDecimalSeparator And (CheckKey = _CheckKey.Numeric Or CheckValidation = _CheckValidation.NumberValidation) Then Me.Text = Strings.Format(Val(Me.Text), "#0.00")
+            ' This runs after the Select, so it replaces any pattern applied above. The text keeps
+            ' "." as decimal separator in every culture, as Val reads it: "3.456" becomes "3.46"
+            ' and "abc" becomes "0.00". It also runs when validation has already failed.
+            If AllowDecimalSeparator And (CheckKey = _CheckKey.Numeric Or CheckValidation = _CheckValidation.NumberValidation) Then Me.Text = Val(Me.Text).ToString("#0.00", Globalization.CultureInfo.InvariantCulture)
         Catch ex As Exception
             ' Any exception above leaves Validating as a new Exception whose message is
             ' ErrorMessage when that has non-blank text, else "Invalid expression"; the original
@@ -726,7 +726,7 @@ Partial Public Class BraleNor
             Case _DateSeparator.Dot
                 strSep = "."
             Case _DateSeparator.Hyphen
-                strSep = "--"
+                strSep = "-"
             Case _DateSeparator.Slash
                 strSep = "/"
             Case _DateSeparator.Space

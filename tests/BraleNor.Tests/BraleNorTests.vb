@@ -65,6 +65,17 @@ Public Class BraleNorTests
         Assert.Equal(ChrW(8), b.Press(ChrW(8)))
     End Sub
 
+    <Fact>
+    Sub BackSpaceThatMovesBackLeavesTheNextKeyChecked()
+        Dim b As New Box With {.CheckKey = K.Alfa, .AdditionalBackKey = BraleNor.BraleNor._AdditionalBackKey.BackSpace}
+        ' Mono's SendKeys throws InvalidCastException while another test's tooltip is the active window.
+        Try
+            b.DoKeyDown(Keys.Back)
+        Catch ex As InvalidCastException
+        End Try
+        Assert.Equal(ChrW(0), b.Press("1"c))
+    End Sub
+
     <Theory>
     <InlineData(S.Slash, "09", "/"c, True)>
     <InlineData(S.Slash, "09", "."c, False)>
@@ -120,6 +131,19 @@ Public Class BraleNorTests
         Dim b As New Box With {.CheckKey = mode, .AllowDecimalSeparator = dec, .CheckValidation = check, .RegularExpression = "00000", .Text = text}
         b.Validate()
         Assert.Equal(shown, b.Text)
+    End Sub
+
+    <Fact>
+    Sub DecimalsStayWhenValidatedTwiceInACommaCulture()
+        Dim old = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+            Dim b As New Box With {.CheckKey = K.Numeric, .AllowDecimalSeparator = True, .Text = "3.456"}
+            b.Validate() : b.Validate()
+            Assert.Equal("3.46", b.Text)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = old
+        End Try
     End Sub
 
     <Theory>
