@@ -77,6 +77,9 @@ L0:
         Select Case Err.Number
             Case 94
                 Resume Next
+            Case Else
+                MsgBox(Err.Number & " " & Err.Description)
+                If Not mDr Is Nothing Then mDr.Close()
         End Select
     End Sub
     Private Sub cmdAssignSecurity_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAssignSecurity.Click
@@ -91,11 +94,12 @@ L0:
         mStrsql = "select code from securitylevel where username='" & SqlText(Trim(Grid.Item(1, Grid.CurrentRow.Index).Value)) & "'"
         If db.State = ConnectionState.Closed Then Connect()
         mSqltran = db.BeginTransaction
-        mStrsql = "CREATE VIEW Slevel AS " & mStrsql
+        Dim mView As String = "Slevel" & Guid.NewGuid.ToString("N")
+        mStrsql = "CREATE VIEW " & mView & " AS " & mStrsql
         gClsDA.InsertUpdateDeleteRecord(mStrsql, mSqltran, 0)
         mSqltran.Commit()
         mSqltran = Nothing
-        mStrsql = "SELECT DISTINCT security.code, [group], subgroup,[desc] FROM security LEFT JOIN slevel ON security.code = slevel.code Where slevel.code is null"
+        mStrsql = "SELECT DISTINCT security.code, [group], subgroup,[desc] FROM security LEFT JOIN " & mView & " slevel ON security.code = slevel.code Where slevel.code is null"
         Dim mCounter As Integer, mDr As SqlDataReader
         Dim mcodes() As Integer = New Integer(1) {}
         mDr = gClsDA.GetRecords(mStrsql)
@@ -117,7 +121,7 @@ L0:
         mSqltran = Nothing
         If db.State = ConnectionState.Closed Then Connect()
         mSqltran = db.BeginTransaction
-        mStrsql = "DROP VIEW Slevel"
+        mStrsql = "DROP VIEW " & mView
         gClsDA.InsertUpdateDeleteRecord(mStrsql, mSqltran, 0)
         mSqltran.Commit()
         mSqltran = Nothing
@@ -187,7 +191,7 @@ L0:
         ElseIf Trim(txtPassword.Text) = "" Then
             txtPassword.Focus()
             Exit Sub
-        ElseIf Trim(txtConfirmPassword.Text) = "" Then
+        ElseIf Trim(txtConfirmPassword.Text) = "" Or Trim(txtConfirmPassword.Text) <> Trim(txtPassword.Text) Then
             txtConfirmPassword.Focus()
             Exit Sub
         ElseIf Trim(txtDefaultRight.Text) = "" Then
@@ -207,27 +211,29 @@ L0:
         If db.State = ConnectionState.Closed Then Connect()
         mSqltran = db.BeginTransaction
         If mMode = "M" Then
-            mStrsql = "update users set users.pwd = '" & SqlText(EncryptPassword(Trim(Me.txtPassword.Text), "E")) & "',username='" & SqlText(Trim(Me.txtUserName.Text)) & "',drights='" & SqlText(EncryptSecurityLevel("E", Me.txtDefaultRight.Text, 987, Trim(Me.txtUserName.Text))) & "',Mrights='" & SqlText(EncryptSecurityLevel("E", Me.txtMasterRight.Text, 654, Trim(Me.txtUserName.Text))) & "' where username = '" & SqlText(Trim(Grid.Item(1, Grid.CurrentRow.Index).Value)) & "'"
+            mStrsql = "update users set users.pwd = '" & SqlText(EncryptPassword(Trim(Me.txtPassword.Text), "E")) & "',username='" & SqlText(Trim(Me.txtUserName.Text)) & "',drights='" & SqlText(EncryptSecurityLevel("E", Me.txtDefaultRight.Text, 987, Trim(Me.txtUserName.Text))) & "',Mrights='" & SqlText(EncryptSecurityLevel("E", Me.txtMasterRight.Text, 654, Trim(Me.txtUserName.Text))) & "' where username = '" & SqlText(Trim(Grid.Item(1, mGridrow).Value)) & "'"
             gClsDA.InsertUpdateDeleteRecord(mStrsql, mSqltran, 0)
-            If Trim(Grid.Item(1, Grid.CurrentRow.Index).Value) <> Trim(Me.txtUserName.Text) Then
-                mStrsql = "update securitylevel set username = '" & SqlText(Trim(Me.txtUserName.Text)) & "' where username ='" & SqlText(Trim(Grid.Item(1, Grid.CurrentRow.Index).Value)) & "'"
+            If Trim(Grid.Item(1, mGridrow).Value) <> Trim(Me.txtUserName.Text) Then
+                mStrsql = "update securitylevel set username = '" & SqlText(Trim(Me.txtUserName.Text)) & "' where username ='" & SqlText(Trim(Grid.Item(1, mGridrow).Value)) & "'"
                 gClsDA.InsertUpdateDeleteRecord(mStrsql, mSqltran, 0)
                 mSqltran.Commit()
                 mSqltran = Nothing
                 mStrsql = "Select * from Securitylevel where username  = '" & SqlText(Trim(Me.txtUserName.Text)) & "'"
-                Dim mDr As SqlDataReader
+                Dim mDr As SqlDataReader, mStatus(1) As String
                 mDr = gClsDA.GetRecords(mStrsql)
                 Do While mDr.Read
                     ReDim Preserve mCodes(mCodes.GetUpperBound(0) + 1)
+                    ReDim Preserve mStatus(mStatus.GetUpperBound(0) + 1)
                     mCodes(mCode) = mDr("code")
+                    mStatus(mCode) = mDr("status").ToString
                     mCode += 1
                 Loop
                 mDr.Close()
                 Dim mCounter As Integer = 0
                 If db.State = ConnectionState.Closed Then Connect()
                 mSqltran = db.BeginTransaction
-                Do Until mCounter = mCodes.Length
-                    mStrsql = "Update securitylevel set status = '" & SqlText(EncryptSecurityLevel("E", Me.txtDefaultRight.Text, mCodes(mCounter), Trim(Me.txtUserName.Text))) & "' where username = '" & SqlText(Trim(Me.txtUserName.Text)) & "' and code = " & mCodes(mCounter)
+                Do Until mCounter = mCodes.Length - 2
+                    mStrsql = "Update securitylevel set status = '" & SqlText(EncryptSecurityLevel("E", EncryptSecurityLevel("D", mStatus(mCounter), mCodes(mCounter), Trim(Grid.Item(1, mGridrow).Value)), mCodes(mCounter), Trim(Me.txtUserName.Text))) & "' where username = '" & SqlText(Trim(Me.txtUserName.Text)) & "' and code = " & mCodes(mCounter)
                     gClsDA.InsertUpdateDeleteRecord(mStrsql, mSqltran, 0)
                     mCounter += 1
                 Loop
@@ -317,6 +323,7 @@ L0:
                 Grid.CurrentCell = Grid.Item(1, mcounter)
                 ChangeColor(Color.Black)
             End If
+            Grid.Item(7, mcounter).Value = Nothing
         Next
 
         If db.State = ConnectionState.Closed Then Connect()
@@ -373,7 +380,7 @@ L0:
     End Sub
     Private Function checkpassword() As Boolean
         Dim mDr As SqlDataReader
-        mStrsql = "select Pwd from users where pwd = '" & SqlText(EncryptPassword(Trim(txtPassword.Text), "E")) & "' and username <> '" & SqlText(Trim(txtUserName.Text)) & "'"
+        mStrsql = "select Pwd from users where pwd = '" & SqlText(EncryptPassword(Trim(txtPassword.Text), "E")) & "' and username <> '" & SqlText(Trim(IIf(mMode = "M", Grid.Item(1, mGridrow).Value, txtUserName.Text))) & "'"
         mDr = gClsDA.GetRecords(mStrsql)
         If mDr.Read Then
             Call MsgBox("Password Exists", MsgBoxStyle.Information)
@@ -394,8 +401,8 @@ L0:
     End Sub
 
     Private Function CheckUserName() As Boolean
-        If mMode = "M" Then Exit Function
         mStrsql = "select username from users where username = '" & SqlText(Trim(txtUserName.Text)) & "'"
+        If mMode = "M" Then mStrsql = mStrsql & " and username <> '" & SqlText(Trim(Grid.Item(1, mGridrow).Value)) & "'"
         Dim mDr As SqlDataReader
         mDr = gClsDA.GetRecords(mStrsql)
         If mDr.Read Then

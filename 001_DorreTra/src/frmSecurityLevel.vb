@@ -19,7 +19,8 @@ Public Class frmSecurityLevel
 
 
         ' Setting RowCount to 0 first clears every old value. The 20 blank rows after it act as
-        ' padding, and the loops and Down-key checks stop at the first blank cell.
+        ' padding (a longer list adds rows), and the loops and Down-key checks stop at the first
+        ' blank cell.
         GridGroup.RowCount = 0
         GridGroup.RowCount = 20
 
@@ -33,6 +34,7 @@ Public Class frmSecurityLevel
         mStrsql = "SELECT [group] FROM security group by [group] order by case [group] when 'TRANSACTION' then 1 when 'REPORT' then 2 when 'OTHERS' then 3 else 4 end"
         xReader = gClsDA.GetRecords(mStrsql)
         Do While xReader.Read
+            If xRow = GridGroup.RowCount Then GridGroup.RowCount += 1
             GridGroup.Item(0, xRow).Value = xReader("group").ToString
             xRow = xRow + 1
         Loop
@@ -129,8 +131,8 @@ Public Class frmSecurityLevel
                 GridsubGroup.Focus()
             Case Keys.Down
                 ' A blank cell holds Nothing, which VB treats as equal to "", so this blocks
-                ' moving into the padding rows.
-                If Grid.Item(0, Grid.CurrentRow.Index + 1).Value = "" Then
+                ' moving into the padding rows; below the last row there is none to move to.
+                If Grid.CurrentRow.Index = Grid.RowCount - 1 OrElse Grid.Item(0, Grid.CurrentRow.Index + 1).Value = "" Then
                     e.SuppressKeyPress = True
                     Exit Sub
                 End If
@@ -152,7 +154,7 @@ Public Class frmSecurityLevel
     Private Sub GridGroup_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridGroup.KeyDown
         Select Case e.KeyCode
             Case Keys.Down
-                If GridGroup.Item(0, GridGroup.CurrentRow.Index + 1).Value = "" Then
+                If GridGroup.CurrentRow.Index = GridGroup.RowCount - 1 OrElse GridGroup.Item(0, GridGroup.CurrentRow.Index + 1).Value = "" Then
                     e.SuppressKeyPress = True
                     Exit Sub
                 End If
@@ -175,6 +177,7 @@ Public Class frmSecurityLevel
                             " FROM security where security.[group]='" & Replace(Trim(GridGroup.Item(0, GridGroup.CurrentRow.Index).Value), "'", "''") & "'"
         mReader = gClsDA.GetRecords(mStrsql)
         Do While mReader.Read
+            If mRow = GridsubGroup.RowCount Then GridsubGroup.RowCount += 1
             GridsubGroup.Item(0, mRow).Value = mReader("subgroups").ToString
             mRow = mRow + 1
         Loop
@@ -204,6 +207,7 @@ Public Class frmSecurityLevel
 
         mReader = gClsDA.GetRecords(mStrsql)
         Do While mReader.Read
+            If mRow = Grid.RowCount Then Grid.RowCount += 1
             Grid.Item(0, mRow).Value = mReader("status").ToString
             Grid.Item(1, mRow).Value = mReader("desc").ToString
             Grid.Item(2, mRow).Value = mReader("days").ToString
@@ -232,7 +236,7 @@ Public Class frmSecurityLevel
 
         Select Case e.KeyCode
             Case Keys.Down
-                If GridsubGroup.Item(0, GridsubGroup.CurrentRow.Index + 1).Value = "" Then
+                If GridsubGroup.CurrentRow.Index = GridsubGroup.RowCount - 1 OrElse GridsubGroup.Item(0, GridsubGroup.CurrentRow.Index + 1).Value = "" Then
                     e.SuppressKeyPress = True
                     Exit Sub
                 End If

@@ -80,6 +80,69 @@ Public Class UserTests
     End Sub
 
     <Fact>
+    Public Sub EditSavesTheEditedUserThoughAnotherRowIsSelected()
+        Ui.Run(Sub()
+                   Dim Users As frmCreateUsers = OpenUsers()
+                   AddUser(Users, "CLERK", "CLERKPWD", "N")
+                   AddUser(Users, "GUARD", "GUARDPWD", "N")
+                   SelectRow(Users.Grid, 1)
+                   Users.cmdEdit.PerformClick()
+                   Users.txtUserName.Text = "CASHIER"
+                   SelectRow(Users.Grid, 2)
+                   Users.btnSave.PerformClick()
+                   Assert.Equal("CASHIER,GUARD,MASTER", Db.Value("select string_agg(username, ',' order by username) from users"))
+                   Finish()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RenameKeepsTheUsersLevels()
+        Ui.Run(Sub()
+                   Dim Users As frmCreateUsers = OpenUsers()
+                   AddUser(Users, "CLERK", "CLERKPWD", "Y")
+                   SelectRow(Users.Grid, 1)
+                   Users.cmdEdit.PerformClick()
+                   Users.txtUserName.Text = "CASHIER"
+                   Users.txtDefaultRight.Text = "N"
+                   Users.btnSave.PerformClick()
+                   ' The levels stored at the add stay; the default right is for levels added later.
+                   Finish()
+                   Assert.True(UsersOpens("CLERKPWD"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RenameRefusesAnotherUsersName()
+        Ui.Run(Sub()
+                   Dim Users As frmCreateUsers = OpenUsers()
+                   AddUser(Users, "CLERK", "CLERKPWD", "N")
+                   AddUser(Users, "GUARD", "GUARDPWD", "N")
+                   SelectRow(Users.Grid, 1)
+                   Users.cmdEdit.PerformClick()
+                   Users.txtUserName.Text = "GUARD"
+                   Assert.False(Valid(Users.txtUserName))
+                   Users.txtUserName.Text = "CLERK"
+                   Assert.True(Valid(Users.txtUserName))
+                   Assert.Equal({"User Already Exists"}, Ui.Said)
+                   Finish()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RenameTakesTheUsersOwnPassword()
+        Ui.Run(Sub()
+                   Dim Users As frmCreateUsers = OpenUsers()
+                   AddUser(Users, "CLERK", "CLERKPWD", "N")
+                   SelectRow(Users.Grid, 1)
+                   Users.cmdEdit.PerformClick()
+                   Users.txtUserName.Text = "CASHIER"
+                   Assert.True(Valid(Users.txtPassword))
+                   Assert.Empty(Ui.Said)
+                   Finish()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ShowPasswordsShowsTheUsersPasswordAndHidesItAgain()
         Ui.Run(Sub()
                    Dim Users As frmCreateUsers = OpenUsers()
@@ -137,6 +200,25 @@ Public Class UserTests
     End Sub
 
     <Fact>
+    Public Sub ASecondCopyOfRightsCopiesFromItsOwnSource()
+        Ui.Run(Sub()
+                   Dim Users As frmCreateUsers = OpenUsers()
+                   AddUser(Users, "CLERK", "CLERKPWD", "N")
+                   AddUser(Users, "GUARD", "GUARDPWD", "Y")
+                   AddUser(Users, "PORTER", "PORTERPWD", "N")
+                   For Each Source In {3, 2}
+                       Users.cmdCopyrights.PerformClick()
+                       For Each Row In {Source, 1}
+                           SelectRow(Users.Grid, Row)
+                           Raise(Users.Grid, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                       Next
+                   Next
+                   Finish()
+                   Assert.True(UsersOpens("CLERKPWD"))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AssignSecurityTogglesALevelAndSetsThemAll()
         Ui.Run(Sub()
                    Dim Users As frmCreateUsers = OpenUsers()
@@ -168,6 +250,37 @@ Public Class UserTests
                        Levels.btnCancel.PerformClick()
                    Next
                    Assert.True(Levels.IsDisposed And DorreTra.My.MyProject.Forms.MainScreen.Visible)
+                   Finish()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AssignSecurityOpensThoughAnEarlierViewWasLeftBehind()
+        Ui.Run(Sub()
+                   ' As a call that failed before dropping its view, or one on another workstation, leaves it.
+                   Db.Value("create view slevel as select code from securitylevel")
+                   Dim Users As frmCreateUsers = OpenUsers()
+                   AddUser(Users, "CLERK", "CLERKPWD", "N")
+                   SelectRow(Users.Grid, 1)
+                   Users.cmdAssignSecurity.PerformClick()
+                   Assert.Equal("CLERK", DorreTra.My.MyProject.Forms.frmSecurityLevel.lblUserName.Text)
+                   Finish()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ALevelListLongerThanTheGridLoads()
+        Ui.Run(Sub()
+                   Db.Value("insert into security select 'OTHERS', 'UTILITY', 100 + g, 'EXTRA ' || g from generate_series(1, 20) g")
+                   Dim Users As frmCreateUsers = OpenUsers()
+                   AddUser(Users, "CLERK", "CLERKPWD", "N")
+                   SelectRow(Users.Grid, 1)
+                   Users.cmdAssignSecurity.PerformClick()
+                   Dim Levels As frmSecurityLevel = DorreTra.My.MyProject.Forms.frmSecurityLevel
+                   Levels.GridGroup.CurrentCell = Levels.GridGroup.Item(0, 2)
+                   Levels.GridsubGroup.CurrentCell = Levels.GridsubGroup.Item(0, 1)
+                   Raise(Levels.GridsubGroup, "OnClick", EventArgs.Empty)
+                   Assert.Equal({"EXTRA 20", "N"}, {Levels.Grid.Item(1, 23).Value, Levels.Grid.Item(0, 23).Value})
                    Finish()
                End Sub)
     End Sub
