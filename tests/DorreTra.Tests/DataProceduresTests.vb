@@ -8,17 +8,6 @@ Public Class DataProceduresTests
         Db.Reset()
     End Sub
 
-    ''' <summary>Runs a body under a day-first culture.</summary>
-    Private Shared Sub DayFirst(ByVal Body As Action)
-        Dim Culture = Thread.CurrentThread.CurrentCulture
-        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
-        Try
-            Body()
-        Finally
-            Thread.CurrentThread.CurrentCulture = Culture
-        End Try
-    End Sub
-
     ''' <summary>Sale bill SB 3 of 25 Dec 2026 for account 7, which has no mobile contact.</summary>
     Private Shared Sub StoreBill(ByVal Name As String, ByVal Telephone1 As String)
         Db.Value("create table sale1 (vtype varchar(2), vdt timestamp, vno integer, slcd varchar(2), acno integer, billamt numeric(12,2), taxretinv varchar(1)); " &

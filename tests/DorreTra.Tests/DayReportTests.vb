@@ -149,18 +149,12 @@ Public Class DayReportTests
 
     <Fact>
     Public Sub UnderADayFirstCultureTheFormOpensAndListsToday()
-        Ui.Run(Sub()
-                   Dim Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-                   Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
-                   Try
-                       Dim Screen As DayTransactionReport = Open()
-                       Assert.Equal(Date.Today.AddHours(9), Screen.DtpTF.Value)
-                       Screen.cmdOK.PerformClick()
-                       Assert.Equal("100001,100002,100003", Listed(Screen))
-                   Finally
-                       Threading.Thread.CurrentThread.CurrentCulture = Culture
-                   End Try
-               End Sub)
+        Ui.Run(Sub() DayFirst(Sub()
+                                  Dim Screen As DayTransactionReport = Open()
+                                  Assert.Equal(Date.Today.AddHours(9), Screen.DtpTF.Value)
+                                  Screen.cmdOK.PerformClick()
+                                  Assert.Equal("100001,100002,100003", Listed(Screen))
+                              End Sub))
     End Sub
 
     <Fact>

@@ -97,20 +97,14 @@ Public Class GateTests
 
     <Fact>
     Public Sub EntryStoresTodayUnderADayFirstCulture()
-        Ui.Run(Sub()
-                   Dim Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-                   Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
-                   Try
-                       Dim Screen As MainScreen = Menu()
-                       Screen.EntryTransactionToolStripMenuItem.PerformClick()
-                       DorreTra.My.MyProject.Forms.EntryTransaction.txtVehicleno.Text = "KA01AB1234"
-                       Ui.Reply("Yes")
-                       DorreTra.My.MyProject.Forms.EntryTransaction.cmdSave.PerformClick()
-                       Screen.Close()
-                   Finally
-                       Threading.Thread.CurrentThread.CurrentCulture = Culture
-                   End Try
-               End Sub)
+        Ui.Run(Sub() DayFirst(Sub()
+                                  Dim Screen As MainScreen = Menu()
+                                  Screen.EntryTransactionToolStripMenuItem.PerformClick()
+                                  DorreTra.My.MyProject.Forms.EntryTransaction.txtVehicleno.Text = "KA01AB1234"
+                                  Ui.Reply("Yes")
+                                  DorreTra.My.MyProject.Forms.EntryTransaction.cmdSave.PerformClick()
+                                  Screen.Close()
+                              End Sub))
         Assert.Equal("t", Db.Value("select entrydate::date = current_date from trn"))
     End Sub
 

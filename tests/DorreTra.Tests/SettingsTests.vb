@@ -25,14 +25,11 @@ Public Class SettingsTests
     ''' <summary>Runs the body with the main screen shown under a day-first culture, as on a British machine.</summary>
     Private Shared Sub DayFirst(ByVal Body As Action(Of MainScreen))
         Ui.Run(Sub()
-                   Dim Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-                   Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
                    Dim Main As MainScreen = DorreTra.My.MyProject.Forms.MainScreen
                    Try
                        Main.Show()
-                       Body(Main)
+                       Ui.DayFirst(Sub() Body(Main))
                    Finally
-                       Threading.Thread.CurrentThread.CurrentCulture = Culture
                        Main.ExitToolStripMenuItem.PerformClick()
                    End Try
                End Sub)

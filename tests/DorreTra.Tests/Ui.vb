@@ -61,6 +61,17 @@ Public Module Ui
         GetType(Control).GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {Args})
     End Sub
 
+    ''' <summary>Runs a body under a day-first culture, as on a British machine.</summary>
+    Public Sub DayFirst(ByVal Body As Action)
+        Dim Culture = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Try
+            Body()
+        Finally
+            Thread.CurrentThread.CurrentCulture = Culture
+        End Try
+    End Sub
+
     ''' <summary>Opens the login screen, types the password and presses OK, as at the program's start.</summary>
     Public Function Login(ByVal Password As String) As LoginForm
         gUser = ""
