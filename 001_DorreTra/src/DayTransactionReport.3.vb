@@ -137,7 +137,7 @@ s:      Select Case Err.Number
                 Resume Next
         End Select
         MsgBox(Err.Description)
-        lreader.Close()
+        If lreader IsNot Nothing Then lreader.Close()
 
     End Sub
 
