@@ -4,15 +4,21 @@ Public Class SlipLostTests
         Db.Reset()
     End Sub
 
+    ''' <summary>Opens the screen and looks up ticket 7, which holds KA01AB1234, a CAR.</summary>
+    Private Shared Function LookUp() As frmSlipLost
+        Dim Screen As frmSlipLost = DorreTra.My.MyProject.Forms.frmSlipLost
+        Screen.Show()
+        Screen.txtInvno.Text = "7"
+        Raise(Screen.txtInvno, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Equal("KA01AB1234 CAR", Screen.lblvehicleno.Text & " " & Screen.lblvehicletype.Text)
+        Return Screen
+    End Function
+
     <Fact>
     Public Sub SaveStoresTheOwnerAndClosesTheTicket()
         Db.Value("insert into vehicletype (name) values ('CAR'); insert into trn (trnid, entrydate, vehicletype, vehicleno, amount, entryimage) values (7, now(), 1, 'KA01AB1234', 20, " & Picture(Color.Green) & ")")
         Ui.Run(Sub()
-                   Dim Screen As frmSlipLost = DorreTra.My.MyProject.Forms.frmSlipLost
-                   Screen.Show()
-                   Screen.txtInvno.Text = "7"
-                   Raise(Screen.txtInvno, "OnKeyDown", New KeyEventArgs(Keys.Enter))
-                   Assert.Equal("KA01AB1234 CAR", Screen.lblvehicleno.Text & " " & Screen.lblvehicletype.Text)
+                   Dim Screen As frmSlipLost = LookUp()
                    Assert.NotNull(Screen.PicEntry.Image)
                    Screen.cmdCapture.PerformClick()
                    Assert.False(Screen.cmdSave.Enabled)
@@ -36,11 +42,7 @@ Public Class SlipLostTests
     Public Sub LookUpShowsATicketSavedWithoutAPicture()
         Db.Value("insert into vehicletype (name) values ('CAR'); insert into trn (trnid, entrydate, vehicletype, vehicleno, amount) values (7, now(), 1, 'KA01AB1234', 20)")
         Ui.Run(Sub()
-                   Dim Screen As frmSlipLost = DorreTra.My.MyProject.Forms.frmSlipLost
-                   Screen.Show()
-                   Screen.txtInvno.Text = "7"
-                   Raise(Screen.txtInvno, "OnKeyDown", New KeyEventArgs(Keys.Enter))
-                   Assert.Equal("KA01AB1234 CAR", Screen.lblvehicleno.Text & " " & Screen.lblvehicletype.Text)
+                   Dim Screen As frmSlipLost = LookUp()
                    Assert.Null(Screen.PicEntry.Image)
                    Screen.Close()
                End Sub)

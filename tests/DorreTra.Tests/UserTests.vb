@@ -27,6 +27,13 @@ Public Class UserTests
         Users.btnSave.PerformClick()
     End Sub
 
+    ''' <summary>Presses Edit on the first user after MASTER and types a new name.</summary>
+    Private Shared Sub EditName(ByVal Users As frmCreateUsers, ByVal Name As String)
+        SelectRow(Users.Grid, 1)
+        Users.cmdEdit.PerformClick()
+        Users.txtUserName.Text = Name
+    End Sub
+
     Private Shared Sub SelectRow(ByVal Grid As DataGridView, ByVal Row As Integer)
         Grid.CurrentCell = Grid.Item(1, Row)
     End Sub
@@ -67,9 +74,7 @@ Public Class UserTests
         Ui.Run(Sub()
                    Dim Users As frmCreateUsers = OpenUsers()
                    AddUser(Users, "CLERK", "CLERKPWD", "N")
-                   SelectRow(Users.Grid, 1)
-                   Users.cmdEdit.PerformClick()
-                   Users.txtUserName.Text = "CASHIER"
+                   EditName(Users, "CASHIER")
                    Users.txtPassword.Text = "CASHPWD"
                    Users.txtConfirmPassword.Text = "CASHPWD"
                    Users.btnSave.PerformClick()
@@ -85,9 +90,7 @@ Public Class UserTests
                    Dim Users As frmCreateUsers = OpenUsers()
                    AddUser(Users, "CLERK", "CLERKPWD", "N")
                    AddUser(Users, "GUARD", "GUARDPWD", "N")
-                   SelectRow(Users.Grid, 1)
-                   Users.cmdEdit.PerformClick()
-                   Users.txtUserName.Text = "CASHIER"
+                   EditName(Users, "CASHIER")
                    SelectRow(Users.Grid, 2)
                    Users.btnSave.PerformClick()
                    Assert.Equal("CASHIER,GUARD,MASTER", Db.Value("select string_agg(username, ',' order by username) from users"))
@@ -100,9 +103,7 @@ Public Class UserTests
         Ui.Run(Sub()
                    Dim Users As frmCreateUsers = OpenUsers()
                    AddUser(Users, "CLERK", "CLERKPWD", "Y")
-                   SelectRow(Users.Grid, 1)
-                   Users.cmdEdit.PerformClick()
-                   Users.txtUserName.Text = "CASHIER"
+                   EditName(Users, "CASHIER")
                    Users.txtDefaultRight.Text = "N"
                    Users.btnSave.PerformClick()
                    ' The levels stored at the add stay; the default right is for levels added later.
@@ -117,9 +118,7 @@ Public Class UserTests
                    Dim Users As frmCreateUsers = OpenUsers()
                    AddUser(Users, "CLERK", "CLERKPWD", "N")
                    AddUser(Users, "GUARD", "GUARDPWD", "N")
-                   SelectRow(Users.Grid, 1)
-                   Users.cmdEdit.PerformClick()
-                   Users.txtUserName.Text = "GUARD"
+                   EditName(Users, "GUARD")
                    Assert.False(Valid(Users.txtUserName))
                    Users.txtUserName.Text = "CLERK"
                    Assert.True(Valid(Users.txtUserName))
@@ -133,9 +132,7 @@ Public Class UserTests
         Ui.Run(Sub()
                    Dim Users As frmCreateUsers = OpenUsers()
                    AddUser(Users, "CLERK", "CLERKPWD", "N")
-                   SelectRow(Users.Grid, 1)
-                   Users.cmdEdit.PerformClick()
-                   Users.txtUserName.Text = "CASHIER"
+                   EditName(Users, "CASHIER")
                    Assert.True(Valid(Users.txtPassword))
                    Assert.Empty(Ui.Said)
                    Finish()
