@@ -1,614 +1,290 @@
 Imports System.Data.SqlClient
 
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class DayTransactionReport
     Inherits System.Windows.Forms.Form
 
-    'Required by the Windows Form Designer
-    Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
-    Friend WithEvents Grid As System.Windows.Forms.DataGridView
-    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
-    Friend WithEvents cmdExit As System.Windows.Forms.Button
-    Friend WithEvents cmdPrint As System.Windows.Forms.Button
-    Friend WithEvents RectangleShape1 As Microsoft.VisualBasic.PowerPacks.RectangleShape
-    Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
-    Friend WithEvents RectangleShape2 As Microsoft.VisualBasic.PowerPacks.RectangleShape
-    Friend WithEvents lblexit As System.Windows.Forms.Label
-    Friend WithEvents lblentry As System.Windows.Forms.Label
-    Friend WithEvents PicEntry As System.Windows.Forms.PictureBox
-    Friend WithEvents PicExit As System.Windows.Forms.PictureBox
-    Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents cmdOK As System.Windows.Forms.Button
-    Friend WithEvents DtpFrom As System.Windows.Forms.DateTimePicker
-    Friend WithEvents Dtpto As System.Windows.Forms.DateTimePicker
-    Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents lblamt As System.Windows.Forms.Label
-    Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents chkpending As System.Windows.Forms.CheckBox
-    Friend WithEvents cmbVehicletype As System.Windows.Forms.ComboBox
-    Friend WithEvents txtVehicleno As System.Windows.Forms.TextBox
-    Friend WithEvents Label5 As System.Windows.Forms.Label
-    Friend WithEvents cmdPrintSlip As System.Windows.Forms.Button
-    Friend WithEvents cmdPrintSumm As System.Windows.Forms.Button
-    Friend WithEvents lblrecords As System.Windows.Forms.Label
-    Friend WithEvents Label7 As System.Windows.Forms.Label
-    Friend WithEvents TrnId As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents EntryDate As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents ExitDate As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents VehicleType As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Vehicleno As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents mAmount As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents mVehicletype As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents lblDelAmt As System.Windows.Forms.Label
-    Friend WithEvents Label6 As System.Windows.Forms.Label
-    Friend WithEvents DtpTF As System.Windows.Forms.DateTimePicker
-    Friend WithEvents Label8 As System.Windows.Forms.Label
-    Friend WithEvents DtpTT As System.Windows.Forms.DateTimePicker
-
-    ''' <summary>
-    ''' Typed As Object, these three are late-bound; member calls on them are resolved only at run
-    ''' time and compile only with Option Strict Off.
-    ''' </summary>
-    Public exApp As Object
-    Public wBook As Object
-    Public wSheet As Object
-    Dim lDatefrom As Date
-    Dim lDateto As Date
-    Dim mStrSQL As String
-    ''' <summary>
-    ''' An open SqlDataReader keeps its connection busy until closed, so this field must be closed
-    ''' before the same connection runs another command.
-    ''' </summary>
-    Dim lreader As SqlDataReader
-    Dim iFocus As Integer
-    Dim vI As Integer
-    ''' <summary>
-    ''' Stays Nothing until ReDim gives it a size.
-    ''' </summary>
-    Dim vWsheet() As String
-    Dim strsql As String
-    Dim irow As Integer
-    Dim TotRecords As Integer
-
-    ''' <summary>
-    ''' InitializeComponent must run first: until then every WithEvents control field below is
-    ''' Nothing.
-    ''' </summary>
-    <System.Diagnostics.DebuggerNonUserCode()> _
-    Public Sub New()
-        InitializeComponent()
+    Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdExit.Click
+        ' When iFocus is 1, this button clears the results instead of closing the form.
+        If iFocus = 1 Then
+            lblamt.Text = ""
+            lblDelAmt.Text = ""
+            lblrecords.Text = ""
+            Grid.RowCount = 0
+            Grid.RowCount = 22
+            DtpFrom.Focus()
+        ElseIf iFocus = 0 Then
+            Me.Close()
+        End If
     End Sub
 
-    'Form overrides dispose to clean up the component list.
-    <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        ' Try/Finally makes MyBase.Dispose run even when disposing a component throws, so the
-        ' form's own resources are still released.
-        Try
-            ' disposing is False on the finalizer path, where other managed objects must not be
-            ' touched; components is only disposed when it was created.
-            If disposing AndAlso components IsNot Nothing Then
-                components.Dispose()
+
+    Private Sub DayTransactionReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim lDate As Date
+        With Grid
+            .RowCount = 22
+        End With
+        If gRemVeh Then chkpending.Visible = True
+        Call PickVehicleType()
+        cmbVehicletype.SelectedIndex = 0
+        DtpFrom.Value = Date.Now
+        Dtpto.Value = Date.Now
+        lblamt.Text = ""
+        lblDelAmt.Text = ""
+        ' The time pickers default to 09:00 AM but start unticked, so no time filter applies until
+        ' the user ticks them.
+        lDate = Date.Today.AddHours(9)
+        DtpTF.Value = lDate
+        DtpTF.Checked = False
+        DtpTT.Value = lDate
+        DtpTT.Checked = False
+    End Sub
+
+
+    Sub PickDetails()
+
+        ' Dropping to zero rows clears the previous results before the grid is set back to 22
+        ' blank rows.
+        Grid.RowCount = 0
+        Grid.RowCount = 22
+        Dim Condi As String = ""
+        Dim lPeakHrs As Long, lSortField As String
+        Dim iRow As Integer
+        Dim lCmd As SqlCommand
+        lblamt.Text = ""
+        lblDelAmt.Text = ""
+        lblrecords.Text = ""
+        ' The time range is used only when both time pickers are ticked. Otherwise the range runs
+        ' from midnight of the from-date to 11:59:59 PM of the to-date.
+        If DtpTF.Checked And DtpTT.Checked And chkpending.Checked = False Then
+            lDatefrom = CStr(DtpFrom.Value.Date) & "  " & Format(DtpTF.Value, "hh:mm:ss tt")
+            lDateto = CStr(Dtpto.Value.Date) & "  " & Format(DtpTT.Value, "hh:mm:ss tt")
+        Else
+            lDatefrom = CStr(DtpFrom.Value.ToShortDateString)
+            lDateto = CStr(Dtpto.Value.Date) & "  " & "11:59:59 PM"
+        End If
+        TotRecords = 0
+        ' Each list item is the name, then 250 spaces, then the code, so reading from position 251
+        ' lands in the padding and Val skips the spaces. For example, "ALL" plus 250 spaces plus
+        ' "0" gives "   0", which is 0, meaning no type filter. This holds while names are at most
+        ' 250 characters.
+        lPeakHrs = Val(Mid(cmbVehicletype.SelectedItem.ToString, 251))
+        ' Pending means no exit recorded yet. Otherwise only rows with a non-zero amount are
+        ' listed.
+        If chkpending.CheckState = CheckState.Checked Then
+            Condi = " and T.ExitDate is null"
+        Else
+            Condi = " and T.Amount <> 0"
+        End If
+        If lPeakHrs <> 0 Then Condi = Condi & " and T.VehicleType = " & lPeakHrs & ""
+        ' Quotes are doubled so the typed number stays inside the SQL literal. The match is on any
+        ' part of the number.
+        If Trim(txtVehicleno.Text) <> "" Then Condi = Condi & " and T.VehicleNo like '%" & txtVehicleno.Text.Replace("'", "''") & "%'"
+        lblamt.Text = ""
+        If gAdvImageCap = "Y" Then
+            lSortField = " order by V.SequenceNo,T.ExitDate"
+        Else
+            lSortField = " order by T.Trnid,T.EntryDate"
+        End If
+
+        ' In parking mode 1 the date range applies to the exit time. Pending vehicles have no exit
+        ' date, so they are always matched on entry time.
+        If gParkingMode = 1 And chkpending.Checked = False Then
+            mStrSQL = "Select T.TrnId,convert(varchar(30),T.EntryDate,100) as EntryDate,convert(varchar(30),T.ExitDate,100) as ExitDate,V.name,T.Vehicleno,T.amount," & _
+                      "T.VehicleType from Trn T left join Vehicletype V on T.Vehicletype = V.Code where T.ExitDate between @From and @To " & Condi & " " & lSortField
+        Else
+            mStrSQL = "Select T.TrnId,convert(varchar(30),T.EntryDate,100) as EntryDate,convert(varchar(30),T.ExitDate,100) as ExitDate,V.name,T.Vehicleno,T.amount," & _
+                      "T.VehicleType from Trn T left join Vehicletype V on T.Vehicletype = V.Code where T.EntryDate between @From and @To " & Condi & " " & lSortField
+        End If
+        If db.State = ConnectionState.Closed Then Connect()
+        lCmd = New SqlCommand(mStrSQL, db)
+        lCmd.Parameters.Add(New SqlParameter("@From", SqlDbType.DateTime)).Value = lDatefrom
+        lCmd.Parameters.Add(New SqlParameter("@To", SqlDbType.DateTime)).Value = lDateto
+        lreader = lCmd.ExecuteReader
+        iRow = 0
+        Do While lreader.Read()
+            Grid.Item(0, iRow).Value = lreader.Item("TrnId")
+            Grid.Item(1, iRow).Value = Format(CDate(lreader.Item("EntryDate").ToString), "dd-MMM-yyyy") + "    " + Format(CDate(lreader.Item("EntryDate").ToString), "hh:mm tt")
+            ' The exit cell stays blank for vehicles still inside.
+            If IsDBNull(lreader.Item("ExitDate")) = False Then Grid.Item(2, iRow).Value = Format(CDate(lreader.Item("ExitDate").ToString), "dd-MMM-yyyy") + "    " + Format(CDate(lreader.Item("ExitDate").ToString), "hh:mm tt")
+            Grid.Item(3, iRow).Value = lreader.Item("name").ToString
+            Grid.Item(4, iRow).Value = lreader.Item("Vehicleno").ToString()
+            Grid.Item(5, iRow).Value = lreader.Item("Amount")
+            Grid.Item(6, iRow).Value = lreader.Item("VehicleType")
+            ' The total is rebuilt from the label text each row. Val of the empty label is 0.
+            lblamt.Text = Format(Val(lblamt.Text) + lreader.Item("Amount"), "0.00")
+            TotRecords += 1
+            lblrecords.Text = TotRecords
+            iRow += 1
+            ' When the last row gets filled, one more row is added, so a blank row always stays
+            ' below the data.
+            If Grid.RowCount = (iRow + 1) Then
+                Grid.RowCount += 1
             End If
-        Finally
-            MyBase.Dispose(disposing)
-        End Try
+        Loop
+        Grid.Focus()
+        lreader.Close()
+        Call FillImage()
     End Sub
 
-    'NOTE: The following procedure is required by the Windows Form Designer
-    'It can be modified using the Windows Form Designer.  
-    'Do not modify it using the code editor.
-    <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponent()
-        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
-        Me.Label1 = New System.Windows.Forms.Label()
-        Me.DtpFrom = New System.Windows.Forms.DateTimePicker()
-        Me.Label8 = New System.Windows.Forms.Label()
-        Me.DtpTF = New System.Windows.Forms.DateTimePicker()
-        Me.Label2 = New System.Windows.Forms.Label()
-        Me.Dtpto = New System.Windows.Forms.DateTimePicker()
-        Me.DtpTT = New System.Windows.Forms.DateTimePicker()
-        Me.Label4 = New System.Windows.Forms.Label()
-        Me.cmbVehicletype = New System.Windows.Forms.ComboBox()
-        Me.Label5 = New System.Windows.Forms.Label()
-        Me.txtVehicleno = New System.Windows.Forms.TextBox()
-        Me.chkpending = New System.Windows.Forms.CheckBox()
-        Me.cmdOK = New System.Windows.Forms.Button()
-        Me.Grid = New System.Windows.Forms.DataGridView()
-        Me.TrnId = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.EntryDate = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.ExitDate = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.VehicleType = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.Vehicleno = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.mAmount = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.mVehicletype = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.lblentry = New System.Windows.Forms.Label()
-        Me.PicEntry = New System.Windows.Forms.PictureBox()
-        Me.lblexit = New System.Windows.Forms.Label()
-        Me.PicExit = New System.Windows.Forms.PictureBox()
-        Me.ShapeContainer1 = New Microsoft.VisualBasic.PowerPacks.ShapeContainer()
-        Me.RectangleShape1 = New Microsoft.VisualBasic.PowerPacks.RectangleShape()
-        Me.RectangleShape2 = New Microsoft.VisualBasic.PowerPacks.RectangleShape()
-        Me.GroupBox2 = New System.Windows.Forms.GroupBox()
-        Me.Label7 = New System.Windows.Forms.Label()
-        Me.lblrecords = New System.Windows.Forms.Label()
-        Me.Label3 = New System.Windows.Forms.Label()
-        Me.lblamt = New System.Windows.Forms.Label()
-        Me.Label6 = New System.Windows.Forms.Label()
-        Me.lblDelAmt = New System.Windows.Forms.Label()
-        Me.cmdPrint = New System.Windows.Forms.Button()
-        Me.cmdPrintSlip = New System.Windows.Forms.Button()
-        Me.cmdPrintSumm = New System.Windows.Forms.Button()
-        Me.cmdExit = New System.Windows.Forms.Button()
-        Me.GroupBox1.SuspendLayout()
-        CType(Me.Grid, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.PicEntry, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.PicExit, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.GroupBox2.SuspendLayout()
-        Me.SuspendLayout()
-        '
-        'GroupBox1
-        '
-        Me.GroupBox1.BackColor = System.Drawing.Color.LightYellow
-        Me.GroupBox1.Controls.Add(Me.Label1)
-        Me.GroupBox1.Controls.Add(Me.DtpFrom)
-        Me.GroupBox1.Controls.Add(Me.Label8)
-        Me.GroupBox1.Controls.Add(Me.DtpTF)
-        Me.GroupBox1.Controls.Add(Me.Label2)
-        Me.GroupBox1.Controls.Add(Me.Dtpto)
-        Me.GroupBox1.Controls.Add(Me.DtpTT)
-        Me.GroupBox1.Controls.Add(Me.Label4)
-        Me.GroupBox1.Controls.Add(Me.cmbVehicletype)
-        Me.GroupBox1.Controls.Add(Me.Label5)
-        Me.GroupBox1.Controls.Add(Me.txtVehicleno)
-        Me.GroupBox1.Controls.Add(Me.chkpending)
-        Me.GroupBox1.Controls.Add(Me.cmdOK)
-        Me.GroupBox1.Location = New System.Drawing.Point(7, 2)
-        Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(1000, 92)
-        Me.GroupBox1.TabIndex = 0
-        Me.GroupBox1.TabStop = False
-        '
-        'Label1
-        '
-        Me.Label1.AutoSize = True
-        Me.Label1.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label1.Location = New System.Drawing.Point(12, 23)
-        Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(60, 18)
-        Me.Label1.TabIndex = 0
-        Me.Label1.Text = "From :"
-        '
-        'DtpFrom
-        '
-        Me.DtpFrom.CustomFormat = "dd-MMM-yyyy"
-        Me.DtpFrom.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.DtpFrom.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DtpFrom.Location = New System.Drawing.Point(78, 19)
-        Me.DtpFrom.Name = "DtpFrom"
-        Me.DtpFrom.Size = New System.Drawing.Size(140, 26)
-        Me.DtpFrom.TabIndex = 1
-        '
-        'Label8
-        '
-        Me.Label8.AutoSize = True
-        Me.Label8.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label8.Location = New System.Drawing.Point(228, 23)
-        Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(58, 18)
-        Me.Label8.TabIndex = 2
-        Me.Label8.Text = "Time :"
-        '
-        'DtpTF
-        '
-        Me.DtpTF.CustomFormat = "hh:mm tt"
-        Me.DtpTF.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.DtpTF.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DtpTF.Location = New System.Drawing.Point(292, 19)
-        Me.DtpTF.Name = "DtpTF"
-        Me.DtpTF.ShowCheckBox = True
-        Me.DtpTF.ShowUpDown = True
-        Me.DtpTF.Size = New System.Drawing.Size(130, 26)
-        Me.DtpTF.TabIndex = 3
-        '
-        'Label2
-        '
-        Me.Label2.AutoSize = True
-        Me.Label2.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label2.Location = New System.Drawing.Point(33, 58)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(39, 18)
-        Me.Label2.TabIndex = 4
-        Me.Label2.Text = "To :"
-        '
-        'Dtpto
-        '
-        Me.Dtpto.CustomFormat = "dd-MMM-yyyy"
-        Me.Dtpto.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Dtpto.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.Dtpto.Location = New System.Drawing.Point(78, 54)
-        Me.Dtpto.Name = "Dtpto"
-        Me.Dtpto.Size = New System.Drawing.Size(140, 26)
-        Me.Dtpto.TabIndex = 5
-        '
-        'DtpTT
-        '
-        Me.DtpTT.CustomFormat = "hh:mm tt"
-        Me.DtpTT.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.DtpTT.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DtpTT.Location = New System.Drawing.Point(292, 54)
-        Me.DtpTT.Name = "DtpTT"
-        Me.DtpTT.ShowCheckBox = True
-        Me.DtpTT.ShowUpDown = True
-        Me.DtpTT.Size = New System.Drawing.Size(130, 26)
-        Me.DtpTT.TabIndex = 6
-        '
-        'Label4
-        '
-        Me.Label4.AutoSize = True
-        Me.Label4.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label4.Location = New System.Drawing.Point(440, 23)
-        Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(121, 18)
-        Me.Label4.TabIndex = 7
-        Me.Label4.Text = "Vehicle Type :"
-        '
-        'cmbVehicletype
-        '
-        Me.cmbVehicletype.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbVehicletype.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cmbVehicletype.Location = New System.Drawing.Point(567, 19)
-        Me.cmbVehicletype.Name = "cmbVehicletype"
-        Me.cmbVehicletype.Size = New System.Drawing.Size(200, 26)
-        Me.cmbVehicletype.TabIndex = 8
-        '
-        'Label5
-        '
-        Me.Label5.AutoSize = True
-        Me.Label5.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label5.Location = New System.Drawing.Point(453, 58)
-        Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(108, 18)
-        Me.Label5.TabIndex = 9
-        Me.Label5.Text = "Vehicle No. :"
-        '
-        'txtVehicleno
-        '
-        Me.txtVehicleno.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtVehicleno.ForeColor = System.Drawing.Color.DarkMagenta
-        Me.txtVehicleno.Location = New System.Drawing.Point(567, 54)
-        Me.txtVehicleno.MaxLength = 20
-        Me.txtVehicleno.Name = "txtVehicleno"
-        Me.txtVehicleno.Size = New System.Drawing.Size(200, 26)
-        Me.txtVehicleno.TabIndex = 10
-        '
-        'chkpending
-        '
-        Me.chkpending.AutoSize = True
-        Me.chkpending.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.chkpending.ForeColor = System.Drawing.Color.Maroon
-        Me.chkpending.Location = New System.Drawing.Point(785, 21)
-        Me.chkpending.Name = "chkpending"
-        Me.chkpending.Size = New System.Drawing.Size(165, 22)
-        Me.chkpending.TabIndex = 11
-        Me.chkpending.Text = "Pending Vehicles"
-        Me.chkpending.UseVisualStyleBackColor = True
-        Me.chkpending.Visible = False
-        '
-        'cmdOK
-        '
-        Me.cmdOK.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cmdOK.Location = New System.Drawing.Point(785, 50)
-        Me.cmdOK.Name = "cmdOK"
-        Me.cmdOK.Size = New System.Drawing.Size(120, 32)
-        Me.cmdOK.TabIndex = 12
-        Me.cmdOK.Text = "&OK"
-        Me.cmdOK.UseVisualStyleBackColor = True
-        '
-        'Grid
-        '
-        Me.Grid.AllowUserToAddRows = False
-        Me.Grid.AllowUserToDeleteRows = False
-        Me.Grid.AllowUserToResizeRows = False
-        Me.Grid.BackgroundColor = System.Drawing.Color.FromArgb(CType(CType(253, Byte), Integer), CType(CType(254, Byte), Integer), CType(CType(199, Byte), Integer))
-        DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
-        DataGridViewCellStyle1.BackColor = System.Drawing.Color.FromArgb(CType(CType(166, Byte), Integer), CType(CType(174, Byte), Integer), CType(CType(130, Byte), Integer))
-        DataGridViewCellStyle1.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        DataGridViewCellStyle1.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Grid.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
-        Me.Grid.ColumnHeadersHeight = 28
-        Me.Grid.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.TrnId, Me.EntryDate, Me.ExitDate, Me.VehicleType, Me.Vehicleno, Me.mAmount, Me.mVehicletype})
-        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
-        DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Window
-        DataGridViewCellStyle2.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        DataGridViewCellStyle2.ForeColor = System.Drawing.SystemColors.ControlText
-        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.Color.Navy
-        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.Color.Gold
-        Me.Grid.DefaultCellStyle = DataGridViewCellStyle2
-        Me.Grid.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
-        Me.Grid.EnableHeadersVisualStyles = False
-        Me.Grid.Location = New System.Drawing.Point(7, 100)
-        Me.Grid.MultiSelect = False
-        Me.Grid.Name = "Grid"
-        Me.Grid.RowHeadersVisible = False
-        Me.Grid.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.Grid.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.Grid.Size = New System.Drawing.Size(740, 420)
-        Me.Grid.TabIndex = 1
-        '
-        'TrnId
-        '
-        Me.TrnId.HeaderText = "Trn. No."
-        Me.TrnId.Name = "TrnId"
-        Me.TrnId.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.TrnId.Width = 75
-        '
-        'EntryDate
-        '
-        Me.EntryDate.HeaderText = "Entry Date / Time"
-        Me.EntryDate.Name = "EntryDate"
-        Me.EntryDate.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.EntryDate.Width = 180
-        '
-        'ExitDate
-        '
-        Me.ExitDate.HeaderText = "Exit Date / Time"
-        Me.ExitDate.Name = "ExitDate"
-        Me.ExitDate.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.ExitDate.Width = 180
-        '
-        'VehicleType
-        '
-        Me.VehicleType.HeaderText = "Vehicle Type"
-        Me.VehicleType.Name = "VehicleType"
-        Me.VehicleType.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.VehicleType.Width = 110
-        '
-        'Vehicleno
-        '
-        Me.Vehicleno.HeaderText = "Vehicle No."
-        Me.Vehicleno.Name = "Vehicleno"
-        Me.Vehicleno.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
-        Me.Vehicleno.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        '
-        'mAmount
-        '
-        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        DataGridViewCellStyle3.Format = "0.00"
-        Me.mAmount.DefaultCellStyle = DataGridViewCellStyle3
-        Me.mAmount.HeaderText = "Amount"
-        Me.mAmount.Name = "mAmount"
-        Me.mAmount.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.mAmount.Width = 70
-        '
-        'mVehicletype
-        '
-        Me.mVehicletype.HeaderText = "mVehicletype"
-        Me.mVehicletype.Name = "mVehicletype"
-        Me.mVehicletype.Visible = False
-        '
-        'lblentry
-        '
-        Me.lblentry.AutoSize = True
-        Me.lblentry.Font = New System.Drawing.Font("Comic Sans MS", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblentry.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.lblentry.Location = New System.Drawing.Point(795, 98)
-        Me.lblentry.Name = "lblentry"
-        Me.lblentry.Size = New System.Drawing.Size(170, 23)
-        Me.lblentry.TabIndex = 2
-        Me.lblentry.Text = "*** Entry Image ***"
-        '
-        'PicEntry
-        '
-        Me.PicEntry.Location = New System.Drawing.Point(752, 126)
-        Me.PicEntry.Name = "PicEntry"
-        Me.PicEntry.Size = New System.Drawing.Size(256, 180)
-        Me.PicEntry.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
-        Me.PicEntry.TabIndex = 3
-        Me.PicEntry.TabStop = False
-        '
-        'lblexit
-        '
-        Me.lblexit.AutoSize = True
-        Me.lblexit.Font = New System.Drawing.Font("Comic Sans MS", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblexit.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.lblexit.Location = New System.Drawing.Point(802, 314)
-        Me.lblexit.Name = "lblexit"
-        Me.lblexit.Size = New System.Drawing.Size(156, 23)
-        Me.lblexit.TabIndex = 4
-        Me.lblexit.Text = "*** Exit Image ***"
-        '
-        'PicExit
-        '
-        Me.PicExit.Location = New System.Drawing.Point(752, 342)
-        Me.PicExit.Name = "PicExit"
-        Me.PicExit.Size = New System.Drawing.Size(256, 180)
-        Me.PicExit.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
-        Me.PicExit.TabIndex = 5
-        Me.PicExit.TabStop = False
-        '
-        'ShapeContainer1
-        '
-        Me.ShapeContainer1.Location = New System.Drawing.Point(0, 0)
-        Me.ShapeContainer1.Margin = New System.Windows.Forms.Padding(0)
-        Me.ShapeContainer1.Name = "ShapeContainer1"
-        Me.ShapeContainer1.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.RectangleShape2, Me.RectangleShape1})
-        Me.ShapeContainer1.Size = New System.Drawing.Size(1016, 636)
-        Me.ShapeContainer1.TabIndex = 7
-        Me.ShapeContainer1.TabStop = False
-        '
-        'RectangleShape1
-        '
-        Me.RectangleShape1.BorderColor = System.Drawing.Color.Maroon
-        Me.RectangleShape1.BorderStyle = System.Drawing.Drawing2D.DashStyle.DashDotDot
-        Me.RectangleShape1.BorderWidth = 2
-        Me.RectangleShape1.Location = New System.Drawing.Point(747, 121)
-        Me.RectangleShape1.Name = "RectangleShape1"
-        Me.RectangleShape1.Size = New System.Drawing.Size(266, 190)
-        '
-        'RectangleShape2
-        '
-        Me.RectangleShape2.BorderColor = System.Drawing.Color.Maroon
-        Me.RectangleShape2.BorderStyle = System.Drawing.Drawing2D.DashStyle.DashDotDot
-        Me.RectangleShape2.BorderWidth = 2
-        Me.RectangleShape2.Location = New System.Drawing.Point(747, 337)
-        Me.RectangleShape2.Name = "RectangleShape2"
-        Me.RectangleShape2.Size = New System.Drawing.Size(266, 190)
-        '
-        'GroupBox2
-        '
-        Me.GroupBox2.BackColor = System.Drawing.Color.LightYellow
-        Me.GroupBox2.Controls.Add(Me.Label7)
-        Me.GroupBox2.Controls.Add(Me.lblrecords)
-        Me.GroupBox2.Controls.Add(Me.Label3)
-        Me.GroupBox2.Controls.Add(Me.lblamt)
-        Me.GroupBox2.Controls.Add(Me.Label6)
-        Me.GroupBox2.Controls.Add(Me.lblDelAmt)
-        Me.GroupBox2.Controls.Add(Me.cmdPrint)
-        Me.GroupBox2.Controls.Add(Me.cmdPrintSlip)
-        Me.GroupBox2.Controls.Add(Me.cmdPrintSumm)
-        Me.GroupBox2.Controls.Add(Me.cmdExit)
-        Me.GroupBox2.Location = New System.Drawing.Point(7, 524)
-        Me.GroupBox2.Name = "GroupBox2"
-        Me.GroupBox2.Size = New System.Drawing.Size(1000, 106)
-        Me.GroupBox2.TabIndex = 6
-        Me.GroupBox2.TabStop = False
-        '
-        'Label7
-        '
-        Me.Label7.AutoSize = True
-        Me.Label7.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label7.Location = New System.Drawing.Point(24, 18)
-        Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(137, 18)
-        Me.Label7.TabIndex = 0
-        Me.Label7.Text = "Total Records :"
-        '
-        'lblrecords
-        '
-        Me.lblrecords.AutoSize = True
-        Me.lblrecords.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblrecords.ForeColor = System.Drawing.Color.Maroon
-        Me.lblrecords.Location = New System.Drawing.Point(180, 18)
-        Me.lblrecords.Name = "lblrecords"
-        Me.lblrecords.Size = New System.Drawing.Size(0, 18)
-        Me.lblrecords.TabIndex = 1
-        '
-        'Label3
-        '
-        Me.Label3.AutoSize = True
-        Me.Label3.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label3.Location = New System.Drawing.Point(30, 46)
-        Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(131, 18)
-        Me.Label3.TabIndex = 2
-        Me.Label3.Text = "Total Amount :"
-        '
-        'lblamt
-        '
-        Me.lblamt.AutoSize = True
-        Me.lblamt.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblamt.ForeColor = System.Drawing.Color.Maroon
-        Me.lblamt.Location = New System.Drawing.Point(180, 46)
-        Me.lblamt.Name = "lblamt"
-        Me.lblamt.Size = New System.Drawing.Size(0, 18)
-        Me.lblamt.TabIndex = 3
-        '
-        'Label6
-        '
-        Me.Label6.AutoSize = True
-        Me.Label6.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label6.Location = New System.Drawing.Point(10, 74)
-        Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(151, 18)
-        Me.Label6.TabIndex = 4
-        Me.Label6.Text = "Deleted Amount :"
-        '
-        'lblDelAmt
-        '
-        Me.lblDelAmt.AutoSize = True
-        Me.lblDelAmt.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDelAmt.ForeColor = System.Drawing.Color.Maroon
-        Me.lblDelAmt.Location = New System.Drawing.Point(180, 74)
-        Me.lblDelAmt.Name = "lblDelAmt"
-        Me.lblDelAmt.Size = New System.Drawing.Size(0, 18)
-        Me.lblDelAmt.TabIndex = 5
-        '
-        'cmdPrint
-        '
-        Me.cmdPrint.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cmdPrint.Location = New System.Drawing.Point(330, 34)
-        Me.cmdPrint.Name = "cmdPrint"
-        Me.cmdPrint.Size = New System.Drawing.Size(143, 41)
-        Me.cmdPrint.TabIndex = 6
-        Me.cmdPrint.Text = "&Print"
-        Me.cmdPrint.UseVisualStyleBackColor = True
-        '
-        'cmdPrintSlip
-        '
-        Me.cmdPrintSlip.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cmdPrintSlip.Location = New System.Drawing.Point(490, 34)
-        Me.cmdPrintSlip.Name = "cmdPrintSlip"
-        Me.cmdPrintSlip.Size = New System.Drawing.Size(143, 41)
-        Me.cmdPrintSlip.TabIndex = 7
-        Me.cmdPrintSlip.Text = "Print &Slip"
-        Me.cmdPrintSlip.UseVisualStyleBackColor = True
-        '
-        'cmdPrintSumm
-        '
-        Me.cmdPrintSumm.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cmdPrintSumm.Location = New System.Drawing.Point(650, 34)
-        Me.cmdPrintSumm.Name = "cmdPrintSumm"
-        Me.cmdPrintSumm.Size = New System.Drawing.Size(163, 41)
-        Me.cmdPrintSumm.TabIndex = 8
-        Me.cmdPrintSumm.Text = "Print S&ummary"
-        Me.cmdPrintSumm.UseVisualStyleBackColor = True
-        '
-        'cmdExit
-        '
-        Me.cmdExit.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cmdExit.Location = New System.Drawing.Point(830, 34)
-        Me.cmdExit.Name = "cmdExit"
-        Me.cmdExit.Size = New System.Drawing.Size(143, 41)
-        Me.cmdExit.TabIndex = 9
-        Me.cmdExit.TabStop = False
-        Me.cmdExit.Text = "&Exit"
-        Me.cmdExit.UseVisualStyleBackColor = True
-        '
-        'DayTransactionReport
-        '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.CancelButton = Me.cmdExit
-        Me.ClientSize = New System.Drawing.Size(1016, 636)
-        Me.ControlBox = False
-        Me.Controls.Add(Me.GroupBox1)
-        Me.Controls.Add(Me.Grid)
-        Me.Controls.Add(Me.lblentry)
-        Me.Controls.Add(Me.PicEntry)
-        Me.Controls.Add(Me.lblexit)
-        Me.Controls.Add(Me.PicExit)
-        Me.Controls.Add(Me.GroupBox2)
-        Me.Controls.Add(Me.ShapeContainer1)
-        Me.Name = "DayTransactionReport"
-        Me.Text = "Day Transaction Report"
-        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
-        Me.GroupBox1.ResumeLayout(False)
-        Me.GroupBox1.PerformLayout()
-        CType(Me.Grid, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.PicEntry, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.PicExit, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.GroupBox2.ResumeLayout(False)
-        Me.GroupBox2.PerformLayout()
-        Me.ResumeLayout(False)
-        Me.PerformLayout()
-
+    Private Sub PickVehicleType()
+        Dim I As Integer = 1
+        cmbVehicletype.Items.Insert(0, "ALL" + Space(250) + "0")
+        mStrSQL = "select name,code from Vehicletype"
+        lreader = gClsDA.GetRecords(mStrSQL)
+        Do While lreader.Read()
+            cmbVehicletype.Items.Insert(I, lreader.Item("name").ToString + Space(250) + lreader.Item("code").ToString)
+            I += 1
+        Loop
+        lreader.Close()
     End Sub
+
+    Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
+        Call PickDetails()
+    End Sub
+
+    ''' <summary>The TrnId of the selected row, 0 for a blank row or none.</summary>
+    Private Function SelectedTrnId() As Long
+        If Grid.CurrentRow Is Nothing Then Return 0
+        Return Val(Grid.Item(0, Grid.CurrentRow.Index).Value & "")
+    End Function
+
+    ''' <summary>
+    ''' Shows the selected row's entry and exit pictures from Trn; a picture not stored leaves its
+    ''' box empty. It reads with a reader of its own, apart from the form's lreader.
+    ''' </summary>
+    Private Sub FillImage()
+        Dim lCmd As SqlCommand
+        Dim lImgReader As SqlDataReader
+        PicEntry.Image = Nothing
+        PicExit.Image = Nothing
+        If SelectedTrnId() = 0 Then Exit Sub
+        If db.State = ConnectionState.Closed Then Connect()
+        lCmd = New SqlCommand("Select EntryImage,ExitImage from Trn where TrnId = @TrnId", db)
+        lCmd.Parameters.Add(New SqlParameter("@TrnId", SqlDbType.Int)).Value = CInt(SelectedTrnId())
+        lImgReader = lCmd.ExecuteReader
+        Do While lImgReader.Read
+            If Not IsDBNull(lImgReader.Item("EntryImage")) Then PicEntry.Image = Image.FromStream(New IO.MemoryStream(CType(lImgReader.Item("EntryImage"), Byte())))
+            If Not IsDBNull(lImgReader.Item("ExitImage")) Then PicExit.Image = Image.FromStream(New IO.MemoryStream(CType(lImgReader.Item("ExitImage"), Byte())))
+        Loop
+        lImgReader.Close()
+    End Sub
+
+    Private Sub Grid_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Grid.SelectionChanged, Grid.Click
+        Call FillImage()
+    End Sub
+
+    Private Sub Grid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Grid.KeyDown
+        ' Enter keeps the selected row, instead of stepping to the next, and goes on to its slip.
+        If e.KeyCode = Keys.Enter Then
+            e.Handled = True
+            cmdPrintSlip.Focus()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Enter moves on to the next filter and Up back to the one before; Up does not also step a
+    ''' date or time.
+    ''' </summary>
+    Private Sub DtpFrom_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DtpFrom.KeyDown, Dtpto.KeyDown, DtpTF.KeyDown, DtpTT.KeyDown, chkpending.KeyDown, txtVehicleno.KeyDown
+        Checkkeyvalue(e)
+        If e.KeyCode = Keys.Up Then e.SuppressKeyPress = True
+    End Sub
+
+    Private Sub cmbVehicletype_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbVehicletype.KeyDown
+        ' Up and Down choose the type, so only Enter moves on.
+        If e.KeyCode = Keys.Enter Then SendKeys.Send("{tab}")
+    End Sub
+
+    ' iFocus is 0 while the first filter holds the focus, so Exit closes the form; once the focus
+    ' has moved on it is 1, and Exit clears the results and comes back here. A mouse click on Exit
+    ' takes the focus from here too (Exit is then already the active control): that click closes.
+    Private Sub DtpFrom_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles DtpFrom.GotFocus
+        iFocus = 0
+    End Sub
+
+    Private Sub DtpFrom_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles DtpFrom.LostFocus
+        If Me.ActiveControl IsNot cmdExit Then iFocus = 1
+    End Sub
+
+    Private Sub txtVehicleno_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtVehicleno.GotFocus
+        SelText(txtVehicleno)
+        iFocus = 1
+    End Sub
+
+    Private Sub txtVehicleno_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtVehicleno.KeyPress
+        e.KeyChar = UCase(e.KeyChar)
+    End Sub
+
+    Private Sub Dtpto_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Dtpto.Validating
+        If Dtpto.Value.Date < DtpFrom.Value.Date Then
+            MsgBox("To Date can not be before From Date !!!", MsgBoxStyle.Information)
+            e.Cancel = True
+        End If
+    End Sub
+
+    Private Sub cmdPrintSlip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintSlip.Click
+        ' The selected row's slip is printed again as the Entry screen prints it.
+        If SelectedTrnId() <> 0 Then SlipPrinting(SelectedTrnId(), "SlipPrinting.rpt")
+    End Sub
+
+    ''' <summary>
+    ''' Stages the listed rows, in the grid's order, in TempReportTable under this machine's mark
+    ''' and this form's name (replacing what was staged there before) for ExcelReport.
+    ''' </summary>
+    Private Sub cmdPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrint.Click
+        Dim lCmd As SqlCommand
+        If db.State = ConnectionState.Closed Then Connect()
+        lCmd = New SqlCommand("delete from tempreporttable where sysmark = @SysMark and repmark = @RepMark", db)
+        lCmd.Parameters.AddWithValue("@SysMark", gMachineName & sysip)
+        lCmd.Parameters.AddWithValue("@RepMark", Me.Name)
+        lCmd.ExecuteNonQuery()
+        strsql = "insert into tempreporttable (sysmark,repmark,intfield1,intfield2,strfield1,strfield2,strfield3,strfield4,decfield1) " & _
+                 "values (@SysMark,@RepMark,@TrnId,@Order,@Type,@VehicleNo,@Entry,@Exit,@Amount)"
+        irow = 0
+        Do While irow < Grid.RowCount AndAlso Grid.Item(0, irow).Value IsNot Nothing
+            lCmd = New SqlCommand(strsql, db)
+            With lCmd.Parameters
+                .AddWithValue("@SysMark", gMachineName & sysip)
+                .AddWithValue("@RepMark", Me.Name)
+                .AddWithValue("@TrnId", Grid.Item(0, irow).Value)
+                .AddWithValue("@Order", irow + 1)
+                .AddWithValue("@Type", Grid.Item(3, irow).Value & "")
+                .AddWithValue("@VehicleNo", Grid.Item(4, irow).Value & "")
+                .AddWithValue("@Entry", Grid.Item(1, irow).Value & "")
+                .AddWithValue("@Exit", Grid.Item(2, irow).Value & "")
+                .AddWithValue("@Amount", Grid.Item(5, irow).Value)
+            End With
+            lCmd.ExecuteNonQuery()
+            irow += 1
+        Loop
+        Call ExcelReport()
+    End Sub
+
+    ''' <summary>
+    ''' Prints the summary of the period last listed, on the date PickDetails matched (the exit date
+    ''' in parking mode 1), the way SlipPrinting prints a slip.
+    ''' </summary>
+    Private Sub cmdPrintSumm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintSumm.Click
+        Dim View As frmViewReport
+        gRPT.FileName = My.Application.Info.DirectoryPath & "\Reports\DaySummary.rpt"
+        ShowHideMessage(True, "R", "")
+        GenDsn()
+        gRPT.RecordSelectionFormula = "{Trn." & IIf(gParkingMode = 1, "ExitDate", "EntryDate") & "} in DateTime(" & Format(lDatefrom, "yyyy,M,d,H,m,s") & ") to DateTime(" & Format(lDateto, "yyyy,M,d,H,m,s") & ")"
+        gRPT.ReportDefinition.ReportObjects.Item("CompName").Text = gCompName
+        gRPT.ReportDefinition.ReportObjects.Item("CompAddress").Text = gCompAddress
+        gRPT.ReportDefinition.ReportObjects.Item("Period").Text = "From : " & Format(lDatefrom, "dd-MM-yyyy hh:mm tt") & "   To : " & Format(lDateto, "dd-MM-yyyy hh:mm tt")
+
+        If gPrintDestination = 0 Then
+            View = frmViewReport
+            View.crvView.ReportSource = gRPT
+            View.Show()
+            View = Nothing
+        ElseIf gPrintDestination = 1 Then
+            gRPT.PrintToPrinter(1, True, 0, 0)
+        End If
+        ShowHideMessage(False, "D", "")
+    End Sub
+
+
 End Class
