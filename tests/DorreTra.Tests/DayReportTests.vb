@@ -1,5 +1,5 @@
 ''' <summary>
-''' The day transaction report (issue 7's jobs), opened from the main screen's Report menu after a
+''' The day transaction report, opened from the main screen's Report menu after a
 ''' login, on today's entries and exits put into Trn with drawn pictures.
 ''' </summary>
 Public Class DayReportTests

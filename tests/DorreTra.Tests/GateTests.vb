@@ -1,5 +1,5 @@
 ''' <summary>
-''' The gate screens (issue 5), opened from MainScreen's menu: vehicle entry and vehicle exit, with two
+''' The gate screens, opened from MainScreen's menu: vehicle entry and vehicle exit, with two
 ''' vehicle types (CAR 20 and SCOOTER 10 every day; SCOOTER's hourly slabs) and the settings as the
 ''' login would read them (parking mode 1, grace 10 minutes, exit slips printed).
 ''' </summary>

@@ -1,4 +1,4 @@
-''' <summary>The login screen (issue 2's jobs), on the database stand-in reset to its seed.</summary>
+''' <summary>The login screen, on the database stand-in reset to its seed.</summary>
 Public Class LoginTests
     Public Sub New()
         Db.Reset()

@@ -1,4 +1,4 @@
-''' <summary>Settings and backup (issue 9): the Utility menu's screens, and where slips go.</summary>
+''' <summary>Settings and backup: the Utility menu's screens, and where slips go.</summary>
 Public Class SettingsTests
     Public Sub New()
         Db.Reset()

@@ -1,4 +1,4 @@
-''' <summary>The slip-lost screen (issue 6): an open ticket closed on the owner's details and picture.</summary>
+''' <summary>The slip-lost screen: an open ticket closed on the owner's details and picture.</summary>
 Public Class SlipLostTests
     Public Sub New()
         Db.Reset()

@@ -1,4 +1,4 @@
-''' <summary>Users, security levels and change user (issue 8's jobs), through MainScreen's Utility menu.</summary>
+''' <summary>Users, security levels and change user, through MainScreen's Utility menu.</summary>
 Public Class UserTests
     Public Sub New()
         Db.Reset()

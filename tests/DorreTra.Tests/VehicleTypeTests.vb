@@ -1,5 +1,5 @@
 ''' <summary>
-''' Vehicle types (issue 4): the list screen opened from MainScreen's menu, VehicleMaster for adding
+''' Vehicle types: the list screen opened from MainScreen's menu, VehicleMaster for adding
 ''' and modifying, and frmRateSlab for the slabs, on the database stand-in reset to its seed.
 ''' </summary>
 Public Class VehicleTypeTests
