@@ -2,9 +2,8 @@ Imports System.Data.SqlClient
 Public Class DataAccess
     '----------------METHOD TO RETURN A SET OF RECORDS FROM DATABASE---------------------------------------------------------------
     Public Function GetRecords(ByVal LstrSQL As String) As SqlDataReader
-        ' State 0 is ConnectionState.Closed, so only a closed connection is reopened; a Broken or
-        ' Connecting one is used as it is.
-        If db.State = 0 Then Connect()
+        ' Only a closed connection is reopened; a Broken or Connecting one is used as it is.
+        If db.State = ConnectionState.Closed Then Connect()
 
         Dim LCMD As New SqlCommand(LstrSQL, db)
         ' The returned reader keeps db busy until the caller closes it.
@@ -12,7 +11,7 @@ Public Class DataAccess
     End Function
 
     Public Function GetRecords(ByVal LstrSQL As String, ByRef LTran As SqlTransaction) As SqlDataReader
-        If db.State = 0 Then Connect()
+        If db.State = ConnectionState.Closed Then Connect()
 
         ' LTran must have been started on db, or the command fails when it runs.
         Dim LCMD As New SqlCommand(LstrSQL, db, LTran)
@@ -20,7 +19,7 @@ Public Class DataAccess
     End Function
 
     Public Function GetRecordsScalar(ByVal LstrSQL As String) As Long
-        If db.State = 0 Then Connect()
+        If db.State = ConnectionState.Closed Then Connect()
 
         Dim LCMD As New SqlCommand(LstrSQL, db)
         ' DBNull gives 0, and no row at all also ends as 0 once converted to Long. A fractional
@@ -28,7 +27,7 @@ Public Class DataAccess
         Return IIf(IsDBNull(LCMD.ExecuteScalar), 0, LCMD.ExecuteScalar)
     End Function
     Public Function GetRecordsScalar1(ByVal LstrSQL As String) As Date
-        If db.State = 0 Then Connect()
+        If db.State = ConnectionState.Closed Then Connect()
 
         Dim LCMD As New SqlCommand(LstrSQL, db)
         ' The first column of the first row must convert to Date; DBNull gives the empty date.
@@ -36,14 +35,14 @@ Public Class DataAccess
     End Function
 
     Public Function GetRecordsScalar(ByVal LstrSQL As String, ByRef LTran As SqlTransaction) As Long
-        If db.State = 0 Then Connect()
+        If db.State = ConnectionState.Closed Then Connect()
 
         Dim LCMD As New SqlCommand(LstrSQL, db, LTran)
         Return IIf(IsDBNull(LCMD.ExecuteScalar), 0, LCMD.ExecuteScalar)
     End Function
 
     Public Function InsertUpdateDeleteRecord(ByVal LstrSQL As String, Optional ByRef LRowsAffected As Long = 0) As Boolean
-        If db.State = 0 Then Connect()
+        If db.State = ConnectionState.Closed Then Connect()
 
         Dim LCMD As New SqlCommand(LstrSQL, db)
         ' ExecuteNonQuery returns -1 when no row count is reported, for example under SET NOCOUNT
@@ -54,7 +53,7 @@ Public Class DataAccess
     End Function
 
     Public Function InsertUpdateDeleteRecord(ByVal LstrSQL As String, ByRef LTran As SqlTransaction, Optional ByRef LRowsAffected As Long = 0) As Boolean
-        If db.State = 0 Then Connect()
+        If db.State = ConnectionState.Closed Then Connect()
 
         Dim LCMD As New SqlCommand(LstrSQL, db, LTran)
         LRowsAffected = LCMD.ExecuteNonQuery
@@ -67,7 +66,7 @@ Public Class DataAccess
         Dim LDAC As New SqlDataAdapter
         Dim LDST As New DataSet
 
-        If db.State = 0 Then Connect()
+        If db.State = ConnectionState.Closed Then Connect()
 
         LDAC.SelectCommand = New SqlCommand(LstrSQL, db)
         ' Fill leaves the open connection open, and each result set becomes its own table: Table,
@@ -81,7 +80,7 @@ Public Class DataAccess
     '----------------METHOD TO PROCESS A SET OF RECORDS USING DATASET, DATAADAPTER---------------------------------------------------------------
     Public Function GetRecordsLocal(ByVal LstrSQL As String, ByRef LDAC As SqlDataAdapter) As DataSet
         Dim LDST As New DataSet
-        If db.State = 0 Then Connect()
+        If db.State = ConnectionState.Closed Then Connect()
 
         ' Any SelectCommand already on the caller's adapter is replaced. LDAC must not be Nothing.
         LDAC.SelectCommand = New SqlCommand(LstrSQL, db)
@@ -94,7 +93,7 @@ Public Class DataAccess
 
     Public Function GetRecordsLocal(ByVal LstrSQL As String, ByRef LDAC As SqlDataAdapter, ByRef LTran As SqlTransaction) As DataSet
         Dim LDST As New DataSet
-        If db.State = 0 Then Connect()
+        If db.State = ConnectionState.Closed Then Connect()
 
         LDAC.SelectCommand = New SqlCommand(LstrSQL, db, LTran)
         LDAC.Fill(LDST)
@@ -107,34 +106,34 @@ Public Class DataAccess
     Public Function GetRecordsMaster(ByVal LstrSQL As String) As SqlDataReader
         ' These mirror the methods above but use dbMaster, so a transaction passed here must come
         ' from dbMaster.
-        If dbMaster.State = 0 Then ConnectMaster()
+        If dbMaster.State = ConnectionState.Closed Then ConnectMaster()
 
         Dim LCMD As New SqlCommand(LstrSQL, dbMaster)
         Return LCMD.ExecuteReader
     End Function
 
     Public Function GetRecordsMaster(ByVal LstrSQL As String, ByRef LTran As SqlTransaction) As SqlDataReader
-        If dbMaster.State = 0 Then ConnectMaster()
+        If dbMaster.State = ConnectionState.Closed Then ConnectMaster()
 
         Dim LCMD As New SqlCommand(LstrSQL, dbMaster, LTran)
         Return LCMD.ExecuteReader
     End Function
     Public Function GetRecordsScalarMaster(ByVal LstrSQL As String) As Long
-        If dbMaster.State = 0 Then ConnectMaster()
+        If dbMaster.State = ConnectionState.Closed Then ConnectMaster()
 
         Dim LCMD As New SqlCommand(LstrSQL, dbMaster)
         Return IIf(IsDBNull(LCMD.ExecuteScalar), 0, LCMD.ExecuteScalar)
     End Function
 
     Public Function GetRecordsScalarMaster(ByVal LstrSQL As String, ByRef LTran As SqlTransaction) As Long
-        If dbMaster.State = 0 Then ConnectMaster()
+        If dbMaster.State = ConnectionState.Closed Then ConnectMaster()
 
         Dim LCMD As New SqlCommand(LstrSQL, dbMaster, LTran)
         Return IIf(IsDBNull(LCMD.ExecuteScalar), 0, LCMD.ExecuteScalar)
     End Function
 
     Public Function InsertUpdateDeleteRecordMaster(ByVal LstrSQL As String, Optional ByRef LRowsAffected As Long = 0) As Boolean
-        If dbMaster.State = 0 Then ConnectMaster()
+        If dbMaster.State = ConnectionState.Closed Then ConnectMaster()
 
         Dim LCMD As New SqlCommand(LstrSQL, dbMaster)
         LRowsAffected = LCMD.ExecuteNonQuery
@@ -142,7 +141,7 @@ Public Class DataAccess
     End Function
 
     Public Function InsertUpdateDeleteRecordMaster(ByVal LstrSQL As String, ByRef LTran As SqlTransaction, Optional ByRef LRowsAffected As Long = 0) As Boolean
-        If dbMaster.State = 0 Then ConnectMaster()
+        If dbMaster.State = ConnectionState.Closed Then ConnectMaster()
 
         Dim LCMD As New SqlCommand(LstrSQL, dbMaster, LTran)
         LRowsAffected = LCMD.ExecuteNonQuery
@@ -153,7 +152,7 @@ Public Class DataAccess
         Dim LDAC As New SqlDataAdapter
         Dim LDST As New DataSet
 
-        If dbMaster.State = 0 Then ConnectMaster()
+        If dbMaster.State = ConnectionState.Closed Then ConnectMaster()
 
 
         LDAC.SelectCommand = New SqlCommand(LstrSQL, dbMaster)
@@ -164,7 +163,7 @@ Public Class DataAccess
 
     Public Function GetRecordsLocalMaster(ByVal LstrSQL As String, ByRef LDAC As SqlDataAdapter) As DataSet
         Dim LDST As New DataSet
-        If dbMaster.State = 0 Then ConnectMaster()
+        If dbMaster.State = ConnectionState.Closed Then ConnectMaster()
 
         LDAC.SelectCommand = New SqlCommand(LstrSQL, dbMaster)
         LDAC.Fill(LDST)
@@ -174,7 +173,7 @@ Public Class DataAccess
 
     Public Function GetRecordsLocalMaster(ByVal LstrSQL As String, ByRef LDAC As SqlDataAdapter, ByRef LTran As SqlTransaction) As DataSet
         Dim LDST As New DataSet
-        If dbMaster.State = 0 Then ConnectMaster()
+        If dbMaster.State = ConnectionState.Closed Then ConnectMaster()
 
         LDAC.SelectCommand = New SqlCommand(LstrSQL, dbMaster, LTran)
         LDAC.Fill(LDST)

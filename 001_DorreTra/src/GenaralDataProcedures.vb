@@ -566,7 +566,7 @@ CompactDatabaseErr:
         gRpt.ReportDefinition.ReportObjects.Item("TIN").Text = "TIN : " & gCompTIN
         gRpt.ReportDefinition.ReportObjects.Item("Caption").Text = lTaxRetInv
         gRpt.ReportDefinition.ReportObjects.Item("mobileno").Text = LMobile
-        gRpt.ReportDefinition.ReportObjects.Item("mWords").Text = getRs(Format(LAmt, "#0.00"))
+        gRpt.ReportDefinition.ReportObjects.Item("mWords").Text = getRs(Format(LAmt, gDecPlaces))
 
         gRpt.DataDefinition.FormulaFields.Item("InvNarr1").Text = "'" & LInvNarr1 & "'"
         gRpt.DataDefinition.FormulaFields.Item("InvNarr2").Text = "'" & LInvNarr2 & "'"
@@ -713,7 +713,7 @@ CompactDatabaseErr:
         gRpt.ReportDefinition.ReportObjects.Item("CompAddress").Text = gCompAddress
         gRpt.ReportDefinition.ReportObjects.Item("TelNo").Text = gCompTel
         gRpt.ReportDefinition.ReportObjects.Item("Caption").Text = "JOURNAL VOUCHER"
-        gRpt.DataDefinition.FormulaFields.Item("Towords").Text = "'" & getRs(Format(LAmt, "#0.00")) & "'"
+        gRpt.DataDefinition.FormulaFields.Item("Towords").Text = "'" & getRs(Format(LAmt, gDecPlaces)) & "'"
 
         gRpt.PrintToPrinter(1, True, 0, 0)
 
@@ -749,7 +749,7 @@ CompactDatabaseErr:
 
         gRpt.ReportDefinition.ReportObjects.Item("PartyName").Text = LName
         gRpt.ReportDefinition.ReportObjects.Item("Amount").Text = "***" & Format(LAmt, "##,##,##0") & "/-"
-        gRpt.ReportDefinition.ReportObjects.Item("ToWords").Text = Mid(getRs(Format(LAmt, "#0.00")), 8)
+        gRpt.ReportDefinition.ReportObjects.Item("ToWords").Text = Mid(getRs(Format(LAmt, gDecPlaces)), 8)
         gRpt.ReportDefinition.ReportObjects.Item("Date").Text = Format(LVdt, "dd-MM-yyyy")
 
         gRpt.PrintToPrinter(1, True, 0, 0)

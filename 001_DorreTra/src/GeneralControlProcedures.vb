@@ -124,8 +124,8 @@ Agn:
                 If AllowDouble = False Then LStrValue = 0
                 If InStr(LTextBox.Text, ".") > 0 Then LStrValue = 0
             Case Else
-                ' 8 (backspace) and 13 (enter) pass so editing and submit still work.
-                If Not (Chr(LStrValue) Like "[0-9]" Or LStrValue = 8 Or LStrValue = 13) Then LStrValue = 0
+                ' Backspace and Enter pass so editing and submit still work.
+                If Not (Chr(LStrValue) Like "[0-9]" Or LStrValue = Keys.Back Or LStrValue = Keys.Enter) Then LStrValue = 0
         End Select
         Return LStrValue
     End Function

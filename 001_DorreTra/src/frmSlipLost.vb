@@ -108,7 +108,7 @@ Public Class frmSlipLost
             SendMessage(hHwnd, WM_CAP_SET_PREVIEW, True, 0)
             ' The owner preview is also sized from PicExit; this works because both picture boxes
             ' are 312 by 225.
-            SetWindowPos(hHwnd, 1, 0, 0, PicExit.Width, PicExit.Height, SWP_NOMOVE Or SWP_NOZORDER)
+            SetWindowPos(hHwnd, HWND_BOTTOM, 0, 0, PicExit.Width, PicExit.Height, SWP_NOMOVE Or SWP_NOZORDER)
         Else
             DestroyWindow(hHwnd)
         End If
