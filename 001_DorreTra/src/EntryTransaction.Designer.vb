@@ -68,9 +68,9 @@ Partial Class EntryTransaction
         Me.cmdCaptureImage = New System.Windows.Forms.Button()
         Me.PicExit = New System.Windows.Forms.PictureBox()
         Me.CmdExit = New System.Windows.Forms.Button()
-        Me.t1 = New System.Windows.Forms.Timer(Me.components)
+        Me.tmShowAmt = New System.Windows.Forms.Timer(Me.components)
         Me.dtpshowtime = New System.Windows.Forms.DateTimePicker()
-        Me.t2 = New System.Windows.Forms.Timer(Me.components)
+        Me.tmTime = New System.Windows.Forms.Timer(Me.components)
         Me.GroupBox1.SuspendLayout()
         CType(Me.PictureBox3, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.picLogo, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -526,10 +526,10 @@ Partial Class EntryTransaction
         Me.CmdExit.Text = "&Exit"
         Me.CmdExit.UseVisualStyleBackColor = True
         '
-        't1
+        'tmShowAmt
         '
-        Me.t1.Enabled = True
-        Me.t1.Interval = 500
+        Me.tmShowAmt.Enabled = True
+        Me.tmShowAmt.Interval = 500
         '
         'dtpshowtime
         '
@@ -544,9 +544,9 @@ Partial Class EntryTransaction
         Me.dtpshowtime.TabIndex = 9
         Me.dtpshowtime.Visible = False
         '
-        't2
+        'tmTime
         '
-        Me.t2.Enabled = True
+        Me.tmTime.Enabled = True
         '
         'EntryTransaction
         '
@@ -604,11 +604,11 @@ Partial Class EntryTransaction
     Friend WithEvents txtVehicleno As System.Windows.Forms.TextBox
     Friend WithEvents lblEntrydate As System.Windows.Forms.Label
     Friend WithEvents lblshowAmt As System.Windows.Forms.Label
-    Friend WithEvents t1 As System.Windows.Forms.Timer
+    Friend WithEvents tmShowAmt As System.Windows.Forms.Timer
     Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents dtpshowtime As System.Windows.Forms.DateTimePicker
-    Friend WithEvents t2 As System.Windows.Forms.Timer
+    Friend WithEvents tmTime As System.Windows.Forms.Timer
     Friend WithEvents lbltime As System.Windows.Forms.Label
     Friend WithEvents PicExit As System.Windows.Forms.PictureBox
     Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox

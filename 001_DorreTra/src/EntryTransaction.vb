@@ -47,7 +47,7 @@ Public Class EntryTransaction
         dtpshowtime.Value = Date.Now
 
         If gParkingMode = 1 Then
-            t1.Enabled = False
+            tmShowAmt.Enabled = False
             lblshowAmt.Visible = False
         End If
 
@@ -499,7 +499,7 @@ Public Class EntryTransaction
         e.KeyChar = UCase(e.KeyChar)
     End Sub
 
-    Private Sub t1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t1.Tick
+    Private Sub t1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmShowAmt.Tick
         ' With a 500 ms interval the amount blinks once a second. gParkingMode 1 disables this at
         ' load.
         lblshowAmt.Visible = Not lblshowAmt.Visible
@@ -509,8 +509,8 @@ Public Class EntryTransaction
         ifocus = 0
     End Sub
 
-    Private Sub t2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t2.Tick
-        ' t2 runs at the default Timer interval of 100 ms to keep the clock label current.
+    Private Sub t2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmTime.Tick
+        ' tmTime runs at the default Timer interval of 100 ms to keep the clock label current.
         dtpshowtime.Value = Date.Now
         lbltime.Text = Format(dtpshowtime.Value, "dd-MMM-yyyy  hh:mm:ss tt")
     End Sub

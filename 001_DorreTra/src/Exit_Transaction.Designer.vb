@@ -49,7 +49,7 @@ Partial Class Exit_Transaction
         Me.lstDevices = New System.Windows.Forms.ListBox
         Me.lblexit = New System.Windows.Forms.Label
         Me.lblentry = New System.Windows.Forms.Label
-        Me.t1 = New System.Windows.Forms.Timer(Me.components)
+        Me.tmEntryExit = New System.Windows.Forms.Timer(Me.components)
         Me.Label1 = New System.Windows.Forms.Label
         Me.Label2 = New System.Windows.Forms.Label
         Me.Label3 = New System.Windows.Forms.Label
@@ -63,9 +63,9 @@ Partial Class Exit_Transaction
         Me.GroupBox2 = New System.Windows.Forms.GroupBox
         Me.Label12 = New System.Windows.Forms.Label
         Me.lblExitDate = New System.Windows.Forms.Label
-        Me.t2 = New System.Windows.Forms.Timer(Me.components)
+        Me.tmTime = New System.Windows.Forms.Timer(Me.components)
         Me.dtpshowtime = New System.Windows.Forms.DateTimePicker
-        Me.t3 = New System.Windows.Forms.Timer(Me.components)
+        Me.tmShowAmt = New System.Windows.Forms.Timer(Me.components)
         Me.P1 = New System.Windows.Forms.PictureBox
         Me.P2 = New System.Windows.Forms.PictureBox
         Me.GroupBox1.SuspendLayout()
@@ -354,10 +354,10 @@ Partial Class Exit_Transaction
         Me.lblentry.TabIndex = 12
         Me.lblentry.Text = "*** Entry Image ***"
         '
-        't1
+        'tmEntryExit
         '
-        Me.t1.Enabled = True
-        Me.t1.Interval = 500
+        Me.tmEntryExit.Enabled = True
+        Me.tmEntryExit.Interval = 500
         '
         'Label1
         '
@@ -515,9 +515,9 @@ Partial Class Exit_Transaction
         Me.lblExitDate.TabIndex = 15
         Me.lblExitDate.Text = "lblEdt"
         '
-        't2
+        'tmTime
         '
-        Me.t2.Enabled = True
+        Me.tmTime.Enabled = True
         '
         'dtpshowtime
         '
@@ -532,10 +532,10 @@ Partial Class Exit_Transaction
         Me.dtpshowtime.TabIndex = 13
         Me.dtpshowtime.Visible = False
         '
-        't3
+        'tmShowAmt
         '
-        Me.t3.Enabled = True
-        Me.t3.Interval = 500
+        Me.tmShowAmt.Enabled = True
+        Me.tmShowAmt.Interval = 500
         '
         'P1
         '
@@ -611,7 +611,7 @@ Partial Class Exit_Transaction
     Friend WithEvents lstDevices As System.Windows.Forms.ListBox
     Friend WithEvents lblexit As System.Windows.Forms.Label
     Friend WithEvents lblentry As System.Windows.Forms.Label
-    Friend WithEvents t1 As System.Windows.Forms.Timer
+    Friend WithEvents tmEntryExit As System.Windows.Forms.Timer
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
@@ -626,7 +626,7 @@ Partial Class Exit_Transaction
     Friend WithEvents txtInvno As BraleNor.BraleNor
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents lbltime As System.Windows.Forms.Label
-    Friend WithEvents t2 As System.Windows.Forms.Timer
+    Friend WithEvents tmTime As System.Windows.Forms.Timer
     Friend WithEvents dtpshowtime As System.Windows.Forms.DateTimePicker
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents Label7 As System.Windows.Forms.Label
@@ -639,7 +639,7 @@ Partial Class Exit_Transaction
     Friend WithEvents picLogo As System.Windows.Forms.PictureBox
     Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
     Friend WithEvents lblshowAmt As System.Windows.Forms.Label
-    Friend WithEvents t3 As System.Windows.Forms.Timer
+    Friend WithEvents tmShowAmt As System.Windows.Forms.Timer
     Friend WithEvents P2 As System.Windows.Forms.PictureBox
     Friend WithEvents P1 As System.Windows.Forms.PictureBox
 End Class

@@ -32,7 +32,7 @@ Partial Class frmBackUp
         Me.fileDB = New System.Windows.Forms.FolderBrowserDialog
         Me.Fdb = New System.Windows.Forms.OpenFileDialog
         Me.lblBackup = New System.Windows.Forms.Label
-        Me.t1 = New System.Windows.Forms.Timer(Me.components)
+        Me.tmBackup = New System.Windows.Forms.Timer(Me.components)
         Me.TableLayoutPanel1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -125,10 +125,10 @@ Partial Class frmBackUp
         Me.lblBackup.TabIndex = 3
         Me.lblBackup.Text = "Back Up DataBase"
         '
-        't1
+        'tmBackup
         '
-        Me.t1.Enabled = True
-        Me.t1.Interval = 500
+        Me.tmBackup.Enabled = True
+        Me.tmBackup.Interval = 500
         '
         'frmBackUp
         '
@@ -165,6 +165,6 @@ Partial Class frmBackUp
     Friend WithEvents fileDB As System.Windows.Forms.FolderBrowserDialog
     Friend WithEvents Fdb As System.Windows.Forms.OpenFileDialog
     Friend WithEvents lblBackup As System.Windows.Forms.Label
-    Friend WithEvents t1 As System.Windows.Forms.Timer
+    Friend WithEvents tmBackup As System.Windows.Forms.Timer
 
 End Class
