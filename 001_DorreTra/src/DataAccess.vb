@@ -26,7 +26,7 @@ Public Class DataAccess
         ' value is rounded to even, so 12.5 becomes 12 and 13.5 becomes 14.
         Return IIf(IsDBNull(LCMD.ExecuteScalar), 0, LCMD.ExecuteScalar)
     End Function
-    Public Function GetRecordsScalar1(ByVal LstrSQL As String) As Date
+    Public Function GetRecordsScalarDate(ByVal LstrSQL As String) As Date
         If db.State = ConnectionState.Closed Then Connect()
 
         Dim LCMD As New SqlCommand(LstrSQL, db)

@@ -16,7 +16,7 @@ Partial Public Class DayTransactionReport
     'Modified On    :   23 OCT 2012
     '************************************************************************************
     Sub ExcelReport()
-        On Error GoTo s
+        On Error GoTo ExcelReportErr
 
         Dim strQry1 As String ' store sql string 
         Dim irowpos As Integer
@@ -132,7 +132,8 @@ Partial Public Class DayTransactionReport
         Exit Sub
 
 ' Error 53 resumes at the next statement; any other error shows its message and ends the routine.
-s:      Select Case Err.Number
+ExcelReportErr:
+        Select Case Err.Number
             Case 53  ' File does not exist.
                 Resume Next
         End Select

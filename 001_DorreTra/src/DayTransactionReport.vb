@@ -48,7 +48,7 @@ Partial Public Class DayTransactionReport
         Grid.RowCount = 0
         Grid.RowCount = 22
         Dim Condi As String = ""
-        Dim lPeakHrs As Long, lSortField As String
+        Dim lVehicleType As Long, lSortField As String
         Dim iRow As Integer
         Dim lCmd As SqlCommand
         lblamt.Text = ""
@@ -68,7 +68,7 @@ Partial Public Class DayTransactionReport
         ' lands in the padding and Val skips the spaces. For example, "ALL" plus 250 spaces plus
         ' "0" gives "   0", which is 0, meaning no type filter. This holds while names are at most
         ' 250 characters.
-        lPeakHrs = Val(Mid(cmbVehicletype.SelectedItem.ToString, 251))
+        lVehicleType = Val(Mid(cmbVehicletype.SelectedItem.ToString, 251))
         ' Pending means no exit recorded yet. Otherwise only rows with a non-zero amount are
         ' listed.
         If chkpending.CheckState = CheckState.Checked Then
@@ -76,7 +76,7 @@ Partial Public Class DayTransactionReport
         Else
             Condi = " and T.Amount <> 0"
         End If
-        If lPeakHrs <> 0 Then Condi = Condi & " and T.VehicleType = " & lPeakHrs & ""
+        If lVehicleType <> 0 Then Condi = Condi & " and T.VehicleType = " & lVehicleType & ""
         ' Quotes are doubled so the typed number stays inside the SQL literal. The match is on any
         ' part of the number.
         If Trim(txtVehicleno.Text) <> "" Then Condi = Condi & " and T.VehicleNo like '%" & txtVehicleno.Text.Replace("'", "''") & "%'"

@@ -78,17 +78,17 @@ Err_Handler:
 
     Public Sub GenDsn()
         Dim F, FileSys
-        Dim TmpVar
+        Dim DsnFolder
         FileSys = Nothing
-        TmpVar = "C:\Program Files\Common Files\ODBC\Data Sources"
+        DsnFolder = "C:\Program Files\Common Files\ODBC\Data Sources"
 
         FileSys = CreateObject("Scripting.FileSystemObject")
         ' The file is deleted and rewritten on each call, so it follows the current gDBaseName and
         ' gServerName.
-        If FileSys.FileExists(TmpVar & "\Dorretra.dsn") Then
-            FileSys.DeleteFile(TmpVar & "\Dorretra.dsn", True)
+        If FileSys.FileExists(DsnFolder & "\Dorretra.dsn") Then
+            FileSys.DeleteFile(DsnFolder & "\Dorretra.dsn", True)
         End If
-        F = FileSys.CreateTextFile(TmpVar & "\Dorretra.dsn", True)
+        F = FileSys.CreateTextFile(DsnFolder & "\Dorretra.dsn", True)
 
         F.WriteLine("[Odbc]()")
         F.WriteLine("DRIVER=SQL Server")

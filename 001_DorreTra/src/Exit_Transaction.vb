@@ -13,12 +13,12 @@ Public Class Exit_Transaction
     Private bmap As Image
     Private ifocus As Integer
     Private mBillFound As Boolean
-    Private Ei As Integer
-    Private Ej As Integer
     ''' <summary>
-    ''' Ei and Ej hold the whole hours and leftover minutes set by CalculateDuration. SaveItem
-    ''' stores them as TotalH and TotalM.
+    ''' The whole hours and leftover minutes set by CalculateDuration. SaveItem stores them as TotalH
+    ''' and TotalM.
     ''' </summary>
+    Private mTotalH As Integer
+    Private mTotalM As Integer
     Private mCode As Integer
 
     Public Property Mode() As String
@@ -164,15 +164,15 @@ Private Sub txtInvno_GotFocus(ByVal sender As Object, ByVal e As System.EventArg
         db.Close()
     End Sub
     ''' <summary>
-    ''' Entry 10:15 and exit 12:40 give Ei = 2 and Ej = 25.
+    ''' Entry 10:15 and exit 12:40 give mTotalH = 2 and mTotalM = 25.
     ''' </summary>
     Private Sub CalculateDuration(ByVal lEntryDT As Date, ByVal lExitDT As Date)
-        Ei = DateDiff(DateInterval.Hour, lEntryDT, lExitDT)
-        Ej = DateDiff(DateInterval.Minute, lEntryDT.AddHours(Ei), lExitDT)
+        mTotalH = DateDiff(DateInterval.Hour, lEntryDT, lExitDT)
+        mTotalM = DateDiff(DateInterval.Minute, lEntryDT.AddHours(mTotalH), lExitDT)
 
         ' Pads to two digits: 5 becomes "05", 12 stays "12" and 123 stays "123".
-        lblhh.Text = Mid("0" & CStr(Ei), IIf(Len("0" & CStr(Ei)) = 2, 1, 2))
-        lblmm.Text = Mid("0" & CStr(Ej), IIf(Len("0" & CStr(Ej)) = 2, 1, 2))
+        lblhh.Text = Mid("0" & CStr(mTotalH), IIf(Len("0" & CStr(mTotalH)) = 2, 1, 2))
+        lblmm.Text = Mid("0" & CStr(mTotalM), IIf(Len("0" & CStr(mTotalM)) = 2, 1, 2))
     End Sub
     Private Sub CalculateInvoiceAmt()
         Dim cmd As SqlCommand
@@ -265,8 +265,8 @@ Private Sub txtInvno_GotFocus(ByVal sender As Object, ByVal e As System.EventArg
         With cmd
             If Not (bmap Is Nothing) Then .Parameters.Add(New SqlParameter("@Picture", SqlDbType.Binary)).Value = ms.ToArray
             .Parameters.Add(New SqlParameter("@Date", SqlDbType.DateTime)).Value = lExitDT
-            .Parameters.Add(New SqlParameter("@EH", SqlDbType.Int)).Value = Ei
-            .Parameters.Add(New SqlParameter("@EM", SqlDbType.Int)).Value = Ej
+            .Parameters.Add(New SqlParameter("@EH", SqlDbType.Int)).Value = mTotalH
+            .Parameters.Add(New SqlParameter("@EM", SqlDbType.Int)).Value = mTotalM
             If gParkingMode = 1 Then .Parameters.Add(New SqlParameter("@Amount", SqlDbType.Decimal)).Value = Val(lblamt.Text)
         End With
         cmd.ExecuteNonQuery()

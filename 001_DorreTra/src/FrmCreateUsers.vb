@@ -49,7 +49,7 @@ Public Class frmCreateUsers
         GpbSave.Enabled = False
     End Sub
     Private Sub PickUsers()
-        On Error GoTo L0
+        On Error GoTo PickUsersErr
         Dim mcounter As Integer
         Grid.RowCount = 0
         Grid.RowCount = 25
@@ -73,7 +73,7 @@ Public Class frmCreateUsers
         Loop
         mDr.Close()
         Exit Sub
-L0:
+PickUsersErr:
         Select Case Err.Number
             Case 94
                 Resume Next
@@ -157,7 +157,7 @@ L0:
         Grid.Focus()
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEdit.Click
+    Private Sub cmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEdit.Click
         If Trim(Grid.Item(1, Grid.CurrentRow.Index).Value) = "" Then
             Grid.Focus()
             Exit Sub
@@ -297,7 +297,7 @@ L0:
         End If
         Grid.Focus()
     End Sub
-    Private Sub cmdCopyights_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCopyrights.Click
+    Private Sub cmdCopyrights_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCopyrights.Click
         cmdCopyrights.Enabled = False
         mCopyRights = 1
         MsgBox("Select user whose security settings you want to copy", MsgBoxStyle.Information)

@@ -191,7 +191,7 @@ Public Class LoginForm
     End Sub
 
     Function GetCompanies() As Boolean
-        On Error GoTo L1
+        On Error GoTo GetCompaniesErr
         InitGrid()
         Dim f As StreamReader
         Dim mStr As String
@@ -232,7 +232,7 @@ TryAgain:
         End While
         f.Close()
         Exit Function
-L1:
+GetCompaniesErr:
         If Err.Number = 53 Then
             MsgBox("ServerName.txt" & vbNewLine & "File not found", MsgBoxStyle.Critical)
             End

@@ -91,7 +91,7 @@ Public Class LoginTests
 
     <Fact>
     Public Sub ADateQueryWithoutAValueGivesTheEmptyDate()
-        Ui.Run(Sub() Assert.Equal(New Date, gClsDA.GetRecordsScalar1("select max(entrydate) from trn")))
+        Ui.Run(Sub() Assert.Equal(New Date, gClsDA.GetRecordsScalarDate("select max(entrydate) from trn")))
     End Sub
 
     ''' <summary>Starts the login screen in a process of its own (the Driver), since these passwords end the program.</summary>
