@@ -60,7 +60,7 @@ Partial Public Class DayTransactionReport
             lDatefrom = CStr(DtpFrom.Value.Date) & "  " & Format(DtpTF.Value, "hh:mm:ss tt")
             lDateto = CStr(Dtpto.Value.Date) & "  " & Format(DtpTT.Value, "hh:mm:ss tt")
         Else
-            lDatefrom = CStr(DtpFrom.Value.ToShortDateString)
+            lDatefrom = DtpFrom.Value.ToShortDateString
             lDateto = CStr(Dtpto.Value.Date) & "  " & "11:59:59 PM"
         End If
         TotRecords = 0
@@ -266,7 +266,6 @@ Partial Public Class DayTransactionReport
     ''' in parking mode 1), the way SlipPrinting prints a slip.
     ''' </summary>
     Private Sub cmdPrintSumm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintSumm.Click
-        Dim View As frmViewReport
         gRPT.FileName = My.Application.Info.DirectoryPath & "\Reports\DaySummary.rpt"
         ShowHideMessage(True, "R", "")
         GenDsn()
@@ -276,10 +275,8 @@ Partial Public Class DayTransactionReport
         gRPT.ReportDefinition.ReportObjects.Item("Period").Text = "From : " & Format(lDatefrom, "dd-MM-yyyy hh:mm tt") & "   To : " & Format(lDateto, "dd-MM-yyyy hh:mm tt")
 
         If gPrintDestination = 0 Then
-            View = frmViewReport
-            View.crvView.ReportSource = gRPT
-            View.Show()
-            View = Nothing
+            frmViewReport.crvView.ReportSource = gRPT
+            frmViewReport.Show()
         ElseIf gPrintDestination = 1 Then
             gRPT.PrintToPrinter(1, True, 0, 0)
         End If

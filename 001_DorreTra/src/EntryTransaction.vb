@@ -75,7 +75,7 @@ Public Class EntryTransaction
         Do
             ' Drivers are enumerated by index until the first index that returns False. Names come
             ' back space-padded in the 100-character buffers, hence Trim.
-            RetValue = WebCam.capGetDriverDescriptionA(CShort(i), szName, 100, szVer, 100)
+            RetValue = WebCam.capGetDriverDescriptionA(i, szName, 100, szVer, 100)
 
             If RetValue = True Then
                 lstDevices.Items.Add(szName.Trim)
@@ -85,13 +85,9 @@ Public Class EntryTransaction
     End Sub
 
     Private Sub OpenPreviewWindow()
-        Dim lwidth, lHeight As Integer
-        lHeight = picCapture.Height
-        lwidth = picCapture.Width
-
         ' The capture window is created as a visible child of picCapture at 640x480 and then
         ' resized to fill the box. Its handle is kept in WebCam.hHwnd for the other calls.
-        WebCam.hHwnd = WebCam.capCreateCaptureWindowA(WebCam.iDevice, WebCam.WS_VISIBLE Or WebCam.WS_CHILD, 0, 0, 640, CShort(480), _
+        WebCam.hHwnd = WebCam.capCreateCaptureWindowA(WebCam.iDevice, WebCam.WS_VISIBLE Or WebCam.WS_CHILD, 0, 0, 640, 480, _
         picCapture.Handle.ToInt32, 0)
 
         ' connect to the webcam
@@ -247,9 +243,6 @@ Public Class EntryTransaction
                 ' why ClearForm runs only later.
                 SaveImage()
             End If
-
-            Dim st As String
-            st = IIf(UCase(Trim(Grid.CurrentRow.Cells(1).Value)) = "IDEAL", UCase(Trim(Grid.CurrentRow.Cells(1).Value)), "")
 
             mStrSQL = "select top 1 rate from RateSlab where VehicleType = " & Val(Grid.CurrentRow.Cells(10).Value) & ""
             Dim dbl As Double

@@ -64,9 +64,6 @@ Public Class Exit_Transaction
     End Sub
 
     Private Sub OpenPreviewWindow()
-        Dim iHeight As Integer = PicExit.Height
-        Dim iWidth As Integer = PicExit.Width
-
         'Open Preview window in picturebox
         hHwnd = capCreateCaptureWindowA(iDevice, WS_VISIBLE Or WS_CHILD, 0, 0, 640, 480, PicExit.Handle.ToInt32, 0)
         'connect to the capture device
@@ -84,10 +81,7 @@ Public Class Exit_Transaction
         End If
     End Sub
 Private Sub txtInvno_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtInvno.GotFocus
-        Dim txtsender As TextBox
-        txtsender = CType(sender, TextBox)
-        SelText(txtsender, 0, Len(sender.text))
-        sender = txtsender
+        SelText(sender, 0, Len(sender.text))
         ifocus = 0
     End Sub
     Private Sub txtInvno_keydown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtInvno.KeyDown
@@ -144,7 +138,7 @@ Private Sub txtInvno_GotFocus(ByVal sender As Object, ByVal e As System.EventArg
                 PicEntry.SizeMode = PictureBoxSizeMode.StretchImage
             End If
 
-            CalculateDuration(CDate(lreader.Item("EntryDate")), (CDate(lreader.Item("ExitDate"))))
+            CalculateDuration(CDate(lreader.Item("EntryDate")), CDate(lreader.Item("ExitDate")))
 
             lblvehicleno.Text = lreader.Item("Vehicleno").ToString
             mCode = CInt(lreader.Item("vCode"))

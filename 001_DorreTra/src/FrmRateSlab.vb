@@ -41,8 +41,8 @@ Public Class frmRateSlab
         mStrSQL = "Select * from RateSlab where VehicleType = " & Code
         Dim mdr As SqlDataReader = gClsDA.GetRecords(mStrSQL)
         While mdr.Read()
-            GridDetails(0, mRowIndex).Value = CType(mdr("HFrom").ToString, String)
-            GridDetails(1, mRowIndex).Value = CType(mdr("HTo").ToString, String)
+            GridDetails(0, mRowIndex).Value = mdr("HFrom").ToString
+            GridDetails(1, mRowIndex).Value = mdr("HTo").ToString
             GridDetails(2, mRowIndex).Value = mdr("Rate")
             txtGridEntry.Text = GridDetails(1, 0).Value
             mRowIndex += 1

@@ -30,8 +30,6 @@ Module GenaralDataProcedures
         If LVtype = "S1" And GenVno = 1 Then GenVno = 1501
         Exit Function
 GenVNoError:
-        Dim LErr As Integer
-        LErr = Err.Number
         MsgBox(Err.Number & " " & Err.Description & " From GenVno")
         If LReader IsNot Nothing Then LReader.Close()
         GenVno = 0
@@ -394,8 +392,6 @@ EmptyDatabaseErr:
 
 CompactDatabaseErr:
 
-        Dim LErr As Integer
-        LErr = Err.Number
         MsgBox(Err.Description, , "Error In Compacting Database")
 
     End Sub

@@ -405,7 +405,6 @@ Err_Handler:
     'Slip Printing
     Public Sub SlipPrinting(ByVal mSrno As Long, ByVal mRepName As String, Optional ByVal mCharges As Double = 0, Optional ByVal mVehichleType As String = "")
         Dim mCurrency As String = ""
-        Dim View As frmViewReport
         If mCharges Then
             mCurrency = "Rs. " & mCharges
         End If
@@ -417,10 +416,8 @@ Err_Handler:
         gRPT.RecordSelectionFormula = "{Trn.trnid} = " & mSrno & ""
 
         If gPrintDestination = 0 Then
-            View = frmViewReport
-            View.crvView.ReportSource = gRPT
-            View.Show()
-            View = Nothing
+            frmViewReport.crvView.ReportSource = gRPT
+            frmViewReport.Show()
         ElseIf gPrintDestination = 1 Then
             gRPT.PrintToPrinter(1, True, 0, 0)
         End If

@@ -145,9 +145,7 @@ Public Class LoginForm
         Randomize()
         mMyPassWord = Mid(Year(Now) + Month(Now) + DateAndTime.Day(Now) * Rnd() + 2479.82 * DateAndTime.Day(Now), 1, 11)
         If Val(Mid(mMyPassWord, 11, 1)) > 5 Then mMyPassWord = Mid(mMyPassWord, 1, 9) & Val(Mid(mMyPassWord, 10, 1)) + 1
-        Dim mReturn As Boolean
-        mReturn = GetCompanies()
-        If mReturn = True Then
+        If GetCompanies() = True Then
         Else
             If Trim(Grid.Columns(0).Name) = "" Then
                 Connect()
@@ -155,8 +153,7 @@ Public Class LoginForm
                 Dim s(1) As String
                 s(0) = Convert.ToString(mReader("compname1"))
                 s(1) = "EsOptical"
-                Dim row As String() = s
-                Grid.Rows.Add(row)
+                Grid.Rows.Add(s)
                 mReader.Close()
                 db.Close()
                 db = Nothing
@@ -182,8 +179,7 @@ Public Class LoginForm
                 sysip = "LOCAL"
             End If
             gTransactionType = UCase(GetSetting("ESPL", "SETTING", "TRNTYPE", ""))
-            Dim sverr As Boolean = ChangeSysDateFormat()
-            If sverr = False Then
+            If ChangeSysDateFormat() = False Then
                 MsgBox("Could not Change Date Format " & vbLf & " Please Contact your system Administrator to change date format to 'MM/dd/yyyy'")
                 Exit Sub
             End If
@@ -212,9 +208,7 @@ TryAgain:
             mStr = f.ReadLine
             If Trim(mStr) = "" Then GoTo TryAgain
             gDBaseName = LTrim(mStr)
-            Dim mResult As Boolean
-            mResult = Connect()
-            If mResult = True Then
+            If Connect() = True Then
                 GetCompanies = True
                 f.Close()
                 Exit Function
@@ -224,8 +218,7 @@ TryAgain:
                 Dim s(1) As String
                 s(0) = Convert.ToString(mReader(0))
                 s(1) = mStr
-                Dim row As String() = s
-                Grid.Rows.Add(row)
+                Grid.Rows.Add(s)
             End While
             mReader.Close()
             db.Close()

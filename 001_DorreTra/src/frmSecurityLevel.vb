@@ -111,7 +111,7 @@ Public Class frmSecurityLevel
         ' Readers close the shared connection after use, so it is reopened here when needed.
         If db.State = ConnectionState.Closed Then Connect()
         mSqlTran = db.BeginTransaction
-        mStrsql = "update securitylevel set status = '" & Replace(EncryptSecurityLevel("E", Trim(Grid.Item(0, Grid.CurrentRow.Index).Value), CLng(Val(Grid.Item(3, Grid.CurrentRow.Index).Value)), lblUserName.Text), "'", "''") & "' where username='" & Replace(lblUserName.Text, "'", "''") & "' and code=" & Val(Grid.Item(3, Grid.CurrentRow.Index).Value)
+        mStrsql = "update securitylevel set status = '" & Replace(EncryptSecurityLevel("E", Trim(Grid.Item(0, Grid.CurrentRow.Index).Value), Val(Grid.Item(3, Grid.CurrentRow.Index).Value), lblUserName.Text), "'", "''") & "' where username='" & Replace(lblUserName.Text, "'", "''") & "' and code=" & Val(Grid.Item(3, Grid.CurrentRow.Index).Value)
         gClsDA.InsertUpdateDeleteRecord(mStrsql, mSqlTran, 0)
         mSqlTran.Commit()
         mSqlTran = Nothing

@@ -85,8 +85,6 @@ Public Class frmSlipLost
     ''' is opened.
     ''' </summary>
     Private Sub OpenPreviewWindow(ByVal mstr As String)
-        Dim height As Integer = PicExit.Height
-        Dim width As Integer = PicExit.Width
         Dim ihandle As System.IntPtr
         Dim iDeviceChar As String
         If mstr = "EXIT" Then
