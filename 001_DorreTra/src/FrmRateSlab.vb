@@ -17,7 +17,7 @@ Public Class frmRateSlab
     Private mSQLTran As SqlTransaction
 
     Private Sub frmRateSlab_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        If e.KeyChar() = Chr(27) Then
+        If e.KeyChar() = Chr(Keys.Escape) Then
             Me.Close()
         End If
     End Sub
