@@ -3,6 +3,6 @@
 # folder it is started in, outside the program's own.
 set -e
 HERE=$(cd "$(dirname "$0")" && pwd)
-dotnet build -v q "$HERE/001_DorreTra/src/DorreTra.vbproj" >/dev/null
+dotnet build -v q "$HERE/DorreTra/src/DorreTra.vbproj" >/dev/null
 . "$HERE/stubs/host.sh"
-exec mono "$HERE/001_DorreTra/src/bin/Debug/net48/DorreTra.exe"
+exec mono "$HERE/DorreTra/src/bin/Debug/net48/DorreTra.exe"

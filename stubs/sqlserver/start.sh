@@ -2,13 +2,13 @@
 # Stands in for the SQL Server instance that DorreTra connects to (ServerName.txt: 127.0.0.1,55432 /
 # parking): starts a private PostgreSQL 15 cluster (trust auth, 127.0.0.1:55432, its own socket folder)
 # in /tmp/dorretra-pg, gives the user running this script a superuser login, and creates the databases
-# master and parking (parking from 001_DorreTra/db/schema.sql and seed.sql) where they are missing.
+# master and parking (parking from DorreTra/db/schema.sql and seed.sql) where they are missing.
 # Running it again keeps the data.  start.sh --reset  puts parking back to the seed.
 set -e
 BIN=/usr/lib/postgresql/15/bin
 ROOT=${DORRETRA_PG:-/tmp/dorretra-pg}
 PORT=${DORRETRA_PG_PORT:-55432}
-DBDIR=$(cd "$(dirname "$0")/../../001_DorreTra/db" && pwd)
+DBDIR=$(cd "$(dirname "$0")/../../DorreTra/db" && pwd)
 ME=$(id -un)
 # The server refuses to run as root, so as root it runs as postgres.
 if [ "$(id -u)" = 0 ]; then AS="runuser -u postgres --"; OWNER=postgres; else AS=""; OWNER=$ME; fi
