@@ -5,7 +5,6 @@ Imports CrystalDecisions.CrystalReports
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.ReportSource
 Imports VB = Microsoft.VisualBasic
-Imports DorreTra.Connection_Class
 Partial Public Class DayTransactionReport
     Inherits System.Windows.Forms.Form
 
