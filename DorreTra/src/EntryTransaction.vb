@@ -492,7 +492,7 @@ Public Class EntryTransaction
         e.KeyChar = UCase(e.KeyChar)
     End Sub
 
-    Private Sub t1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmShowAmt.Tick
+    Private Sub tmShowAmt_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmShowAmt.Tick
         ' With a 500 ms interval the amount blinks once a second. gParkingMode 1 disables this at
         ' load.
         lblshowAmt.Visible = Not lblshowAmt.Visible
@@ -502,7 +502,7 @@ Public Class EntryTransaction
         ifocus = 0
     End Sub
 
-    Private Sub t2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmTime.Tick
+    Private Sub tmTime_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmTime.Tick
         ' tmTime runs at the default Timer interval of 100 ms to keep the clock label current.
         dtpshowtime.Value = Date.Now
         lbltime.Text = Format(dtpshowtime.Value, "dd-MMM-yyyy  hh:mm:ss tt")

@@ -196,7 +196,7 @@ Private Sub txtInvno_GotFocus(ByVal sender As Object, ByVal e As System.EventArg
     Private Sub txtInvno_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtInvno.LostFocus
         ifocus = 1
     End Sub
-    Private Sub t1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmEntryExit.Tick
+    Private Sub tmEntryExit_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmEntryExit.Tick
         lblentry.Visible = Not lblentry.Visible
         lblexit.Visible = Not lblexit.Visible
     End Sub
@@ -282,11 +282,11 @@ Private Sub txtInvno_GotFocus(ByVal sender As Object, ByVal e As System.EventArg
     Private Sub CmdExit_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdExit.GotFocus
         ifocus = 0
     End Sub
-    Private Sub t2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmTime.Tick
+    Private Sub tmTime_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmTime.Tick
         dtpshowtime.Value = Date.Now
         lbltime.Text = Format(dtpshowtime.Value, "dd-MMM-yyyy  hh:mm:ss tt")
     End Sub
-    Private Sub t3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmShowAmt.Tick
+    Private Sub tmShowAmt_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmShowAmt.Tick
         lblshowAmt.Visible = Not lblshowAmt.Visible
     End Sub
 End Class

@@ -87,7 +87,7 @@ BackUpErr:
 
     End Sub
 
-    Private Sub t1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmBackup.Tick
+    Private Sub tmBackup_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmBackup.Tick
         lblBackup.Visible = Not lblBackup.Visible
     End Sub
 End Class
